@@ -124,7 +124,6 @@ Partial Public Class Form1
                     ' Keeps the loaded image so it can be disposed once Clone has made the cropped
                     ' copy.
                     Dim tmpBitmap As Bitmap = imgs
-                    Dim trimBmp As Bitmap = trimingFilter_cam_tmp
                     imgs = tmpBitmap.Clone(clipRect, tmpBitmap.PixelFormat)
                     tmpBitmap.Dispose()
                 End If
@@ -189,7 +188,6 @@ Partial Public Class Form1
                     imgs = System.Drawing.Image.FromFile(infoMakeAvi.Files(fileIndex))
                     If (0 < clipRect.Width And 0 < clipRect.Height) Then
                         Dim tmpBitmap As Bitmap = imgs
-                        Dim trimBmp As Bitmap = trimingFilter_cam_tmp
                         imgs = tmpBitmap.Clone(clipRect, tmpBitmap.PixelFormat)
                         tmpBitmap.Dispose()
                     End If

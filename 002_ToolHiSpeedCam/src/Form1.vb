@@ -8,12 +8,6 @@ Imports ToolJaltalorBase
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' A Public Const is copied into every assembly compiled against it. A changed value only
-    ''' reaches those assemblies after they are rebuilt.
-    ''' </summary>
-    Public Const password_Conf As String = "<password>"
-
     Private meTitle As String
     Private ts As TimeSpan
     Public dispPnlNo As Short
