@@ -199,7 +199,9 @@ Partial Public Class Form1
 
         Me.FormBorderStyle = FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
-        Me.Size = New System.Drawing.Size(350, 20)
+        ' Only the title bar shows. A client height of 0 keeps the frame whole, which Mono needs to
+        ' paint the form (Windows enlarges a smaller form to its frame by itself).
+        Me.ClientSize = New System.Drawing.Size(350, 0)
         lblTrimingMonitor_pos_Title.Visible = False
         lblTrimingMonitor_pos.Visible = False
         lblTrimingMonitor_size_Title.Visible = False
@@ -432,7 +434,7 @@ Partial Public Class Form1
                 ToolStrip1.Enabled = False
                 dispPnlNo = -1
                 setDispPnl(dispPnlNo)
-                Me.Size = New System.Drawing.Size(300, 20)
+                Me.ClientSize = New System.Drawing.Size(300, 0)
                 Me.MaximizeBox = False
                 MsgBox("ライセンスの異常", , "警告")
                 Exit Sub
