@@ -88,3 +88,50 @@ Class App
         End Try
     End Sub
 End Class
+
+Module AppSteps
+    ''' <summary>Opens tile N's device dialog (btnCamNLayout) and chooses stand-in camera index.</summary>
+    <Runtime.CompilerServices.Extension>
+    Sub ChooseCamera(app As App, tile As Integer, index As Integer)
+        app.Answered(Sub() Click(app.F, "btnCam" & tile & "Layout_Click"),
+                     Sub(dialog)
+                         CType(dialog.Controls("devicesList"), ListBox).SelectedIndex = index
+                         CType(dialog.Controls("okButton"), Button).PerformClick()
+                     End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks ライブ開始 and runs work from inside the live loop once frames flow; when until holds
+    ''' (polled while the loop runs, 10 s at most) it clicks the button again to stop.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension>
+    Sub WhileLive(app As App, work As Action, Optional until As Func(Of Boolean) = Nothing)
+        Dim failure As Exception = Nothing
+        Dim clock As New Stopwatch
+        Dim stopLive As Action = Sub()
+                                     If app.F.btmCamLive.Text = "ライブ停止" Then Click(app.F, "btmCamLive_Click")
+                                 End Sub
+        Dim poll As Action = Nothing
+        poll = Sub()
+                   If until Is Nothing OrElse until() OrElse clock.ElapsedMilliseconds > 10000 Then
+                       stopLive()
+                   Else
+                       After(100, poll)
+                   End If
+               End Sub
+        Run(Sub()
+                After(800, Sub()
+                               Try
+                                   work()
+                                   clock.Start()
+                                   poll()
+                               Catch ex As Exception
+                                   failure = ex
+                                   stopLive()
+                               End Try
+                           End Sub)
+                Click(app.F, "btmCamLive_Click")
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+End Module

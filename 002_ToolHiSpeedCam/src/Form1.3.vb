@@ -302,8 +302,9 @@ Partial Public Class Form1
                 'ファイル出力
                 Try
                     ' Bitmap.Save does not create the Cam folder. A missing folder or any other
-                    ' write error is swallowed here, so no message is shown.
-                    bmp(camNo).Save(outFilePath, InfoSaveFile.FileType)
+                    ' write error is swallowed here, so no message is shown. GDI+ takes the path
+                    ' with the system's own separator (Mono does not map "\" for it).
+                    bmp(camNo).Save(outFilePath.Replace("\", IO.Path.DirectorySeparatorChar), InfoSaveFile.FileType)
                 Catch ex As Exception
                     'ファイル保存で例外が発生
                 End Try

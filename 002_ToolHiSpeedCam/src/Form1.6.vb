@@ -32,7 +32,7 @@ Partial Public Class Form1
             Try
                 Dim fileNameAvi As String
 
-                fileNameAvi = infoSystem.folderPath & "\Cam" & camNo.ToString & "\" & System.IO.Path.GetFileNameWithoutExtension(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value))) & ".avi"
+                fileNameAvi = infoSystem.folderPath & "\Cam" & camNo.ToString & "\" & System.IO.Path.GetFileNameWithoutExtension(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value - 1))) & ".avi"
                 ' makeAvi takes a 0-based camera index, while the spinner is 1-based.
                 retSize = makeAvi(camNo - 1, infoMakeAvi.Fileextetion, Convert.ToInt16(nudStep_MakeAvi.Value), fileNameAvi, flgFileSizeOver)
             Catch ex As Exception
@@ -43,9 +43,9 @@ Partial Public Class Form1
             Else
                 If flgFileSizeOver = True Then
                     ' GB here is 1,000,000,000 bytes, so 1,260,000,000 bytes shows as 1.3GB.
-                    lblMesMakeAvi.Text = "Aviファイル作成中断（FileSizeOver） :" & System.IO.Path.GetFileNameWithoutExtension(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value))) & ".avi (" & (retSize / 1000000000).ToString("F1") & "GB)"
+                    lblMesMakeAvi.Text = "Aviファイル作成中断（FileSizeOver） :" & System.IO.Path.GetFileNameWithoutExtension(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value - 1))) & ".avi (" & (retSize / 1000000000).ToString("F1") & "GB)"
                 Else
-                    lblMesMakeAvi.Text = "Aviファイル作成完了 :" & System.IO.Path.GetFileNameWithoutExtension(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value))) & ".avi (" & (retSize / 1000000000).ToString("F1") & "GB)"
+                    lblMesMakeAvi.Text = "Aviファイル作成完了 :" & System.IO.Path.GetFileNameWithoutExtension(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value - 1))) & ".avi (" & (retSize / 1000000000).ToString("F1") & "GB)"
                 End If
             End If
         End If
@@ -114,10 +114,12 @@ Partial Public Class Form1
                 Exit Function
             End If
             _AVwriter(camNo) = New AVIWriter()
+            ' The rate is set before Open, which writes it into the stream header.
+            _AVwriter(camNo).FrameRate = Convert.ToInt32(nudAviFramRate.Value)
             Try
                 ' The first image is opened only to fix the frame size. The AVI is opened once
                 ' with that size, and every later image is scaled onto it by DrawImage.
-                imgs = System.Drawing.Image.FromFile(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value)))
+                imgs = System.Drawing.Image.FromFile(infoMakeAvi.Files(Convert.ToInt32(nudStartFile.Value - 1)))
                 ' A zero width or height means no crop. A rectangle that reaches outside the image
                 ' makes Clone throw, which ends the run with 0.
                 If (0 < clipRect.Width And 0 < clipRect.Height) Then
@@ -151,7 +153,6 @@ Partial Public Class Form1
             End Try
 
 
-            _AVwriter(camNo).FrameRate = Convert.ToInt32(nudAviFramRate.Value)
             ' The spinners are 1-based and the loop index is 0-based, so the bar range is shifted
             ' by one. For example, files 1 to 100 give 0 to 99.
             pbarMakeAvi.Minimum = Convert.ToInt32(nudStartFile.Value - 1)
@@ -444,7 +445,9 @@ Partial Public Class Form1
 
         ' A three-letter extension pattern also matches longer extensions that start with it, so
         ' "*.tif" picks up .tiff files as well.
-        files = Directory.GetFiles(fnameCam1 & (camNo + 1).ToString, "*." & extention)
+        ' The folder is given with the system's own separator, so that the paths returned open
+        ' with Image.FromFile too (Mono maps "\" for System.IO, not for GDI+).
+        files = Directory.GetFiles((fnameCam1 & (camNo + 1).ToString).Replace("\", Path.DirectorySeparatorChar), "*." & extention)
 
         Return files
 
