@@ -135,3 +135,41 @@ Module AppSteps
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 End Module
+
+Module Files
+    ''' <summary>Writes count 320x240 images img_001.. into folder: gray 100 with a white block at (100,80)-(200,160).</summary>
+    Sub MakeImages(folder As String, count As Integer, format As Imaging.ImageFormat, ext As String)
+        Directory.CreateDirectory(folder)
+        For i = 1 To count
+            Using bmp As New Bitmap(320, 240, Imaging.PixelFormat.Format24bppRgb)
+                Using g = Graphics.FromImage(bmp)
+                    g.Clear(Color.FromArgb(100, 100, 100))
+                    g.FillRectangle(Brushes.White, 100, 80, 100, 80)
+                End Using
+                bmp.Save(Path.Combine(folder, String.Format("img_{0:000}.{1}", i, ext)), format)
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>Drags the real mouse (xdotool) between two client points of a form.</summary>
+    Sub Drag(form As Control, fromPoint As Point, toPoint As Point)
+        Dim a = form.PointToScreen(fromPoint), b = form.PointToScreen(toPoint)
+        For Each args In {$"mousemove {a.X} {a.Y}", "mousedown 1", $"mousemove {(a.X + b.X) \ 2} {(a.Y + b.Y) \ 2}", $"mousemove {b.X} {b.Y}", "mouseup 1"}
+            Using p = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
+                p.WaitForExit()
+            End Using
+            Pump(150)
+        Next
+    End Sub
+
+    ''' <summary>Frame count, width, height and rate from an AVI file's headers, and the idx1 entries.</summary>
+    Function AviInfo(file As String) As Integer()
+        Dim bytes = IO.File.ReadAllBytes(file)
+        Dim text = System.Text.Encoding.ASCII.GetString(bytes)
+        Dim avih = text.IndexOf("avih") + 8, strh = text.IndexOf("strh") + 8, idx1 = text.LastIndexOf("idx1")
+        Assert.Equal("RIFF", text.Substring(0, 4))
+        Assert.Equal(bytes.Length - 8, BitConverter.ToInt32(bytes, 4))
+        Return {BitConverter.ToInt32(bytes, avih + 16), BitConverter.ToInt32(bytes, avih + 32), BitConverter.ToInt32(bytes, avih + 36),
+                BitConverter.ToInt32(bytes, strh + 24), BitConverter.ToInt32(bytes, idx1 + 4) \ 16}
+    End Function
+End Module
