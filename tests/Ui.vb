@@ -13,6 +13,10 @@ Module Ui
     Private worker As Thread
 
     Sub Run(action As Action)
+        If Thread.CurrentThread Is worker Then
+            action()
+            Return
+        End If
         If worker Is Nothing Then
             worker = New Thread(Sub()
                                     For Each item In work.GetConsumingEnumerable()
