@@ -9,14 +9,16 @@ Class App
 
     Public ReadOnly Folder As String
     Public Messages As List(Of String)
+    Private ReadOnly ownsFolder As Boolean
 
-    Sub New(cameras As Integer, Optional prepare As Action(Of String) = Nothing)
-        Folder = Path.Combine(Path.GetTempPath(), "hsc-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Folder)
-        If prepare IsNot Nothing Then prepare(Folder)
+    Sub New(cameras As Integer, Optional prepare As Action(Of String) = Nothing, Optional folder As String = Nothing)
+        ownsFolder = folder Is Nothing
+        Me.Folder = If(folder, Path.Combine(Path.GetTempPath(), "hsc-" & Guid.NewGuid().ToString("N")))
+        Directory.CreateDirectory(Me.Folder)
+        If prepare IsNot Nothing Then prepare(Me.Folder)
         Environment.SetEnvironmentVariable("AFORGE_STUB_CAMERAS", cameras.ToString())
         Run(Sub()
-                Directory.SetCurrentDirectory(Folder)
+                Directory.SetCurrentDirectory(Me.Folder)
                 Messages = AnswerDialogs()
                 F.Show()
                 Pump(200)
@@ -42,15 +44,18 @@ Class App
         End Get
     End Property
 
-    ''' <summary>What Form1_Load does once the licence check has passed.</summary>
+    ''' <summary>The state a passing licence check leaves: the toolbar as it was, and the rest of Form1_Load.</summary>
     Sub BehindLicence()
         Run(Sub()
+                F.ToolStrip1.Enabled = True
                 F.dispPnlNo = 0
                 F.setDispPnl(F.dispPnlNo)
                 CallPrivate(F, "dispCamInfo", 0S)
                 F.clbxDeviceList.SetItemChecked(0, False)
+                F.TopMost = True
                 F.Timer1.Interval = 300
                 F.Timer2.Interval = 3000
+                If F.cbxDelFile_auto.Checked Then F.Timer2.Start() Else F.Timer2.Stop()
             End Sub)
     End Sub
 
@@ -83,7 +88,7 @@ Class App
                 End Try
             End Sub)
         Try
-            Directory.Delete(Folder, True)
+            If ownsFolder Then Directory.Delete(Folder, True)
         Catch ex As IOException
         End Try
     End Sub
