@@ -28,19 +28,19 @@ Class App
 
     ReadOnly Property F As Form1
         Get
-            Return MyProject.Forms.Form1
+            Return OnUi(MyProject.Forms.Form1)
         End Get
     End Property
 
     ReadOnly Property F2 As Form2
         Get
-            Return MyProject.Forms.Form2
+            Return OnUi(MyProject.Forms.Form2)
         End Get
     End Property
 
     ReadOnly Property F3 As Form3
         Get
-            Return MyProject.Forms.Form3
+            Return OnUi(MyProject.Forms.Form3)
         End Get
     End Property
 

@@ -154,6 +154,58 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Sub PartialViewShowsTheDrawnAreaOverTheChosenPlayer()
+        Using app = Started(2)
+            Run(Sub() Click(app.F, "tsmGatImg_Click"))
+            app.ChooseCamera(1, 0)
+            app.ChooseCamera(2, 1)
+            Run(Sub()
+                    app.F.cbxCam1_Enable.Checked = True
+                    app.F.cbxCam2_Enable.Checked = True
+                    Click(app.F, "tsmGetImg_Triming_Click")
+                    Assert.Equal(10S, app.F.dispPnlNo)
+                End Sub)
+            Dim box As PictureBox = Nothing
+            Run(Sub() box = app.F2.pbxImgTriming1)
+            Dim shownAt As Point
+            app.WhileLive(Sub()
+                              app.F.rbtnMultiDisp_Ch1.Checked = True
+                              app.F.nudCamNoMulitiDisp.Value = 1
+                              app.F.nudMulitiDisp.Value = 2
+                              app.F.cbxTriming_Monitor.Checked = True
+                              Click(app.F, "btnTriming_Monitor_Click")
+                              Assert.Equal("設定保存", app.F.btnTriming_Monitor.Text)
+                              Assert.Equal(New Point(0, 0), box.Location)
+                              Assert.Equal(New Size(320, 240), box.Image.Size)
+                              Dim a As New Point(box.Width * 6 \ 10, box.Height * 6 \ 10), b As New Point(box.Width * 8 \ 10, box.Height * 3 \ 4)
+                              Assert.False(app.F.Bounds.Contains(app.F2.PointToScreen(a)))
+                              Drag(app.F2, a, b)
+                              Dim area = app.F.infoMultiDisp_Tmp(0).infoTriming
+                              Assert.InRange(area.X, 190S, 194S)
+                              Assert.Equal(Color.FromArgb(255, 0, 0), CType(box.Image, Bitmap).GetPixel(area.X + 5, area.Y))
+                              Click(app.F, "btnTriming_Monitor_Click")
+                              Assert.Equal("設定開始", app.F.btnTriming_Monitor.Text)
+                          End Sub,
+                          Function()
+                              shownAt = box.Location
+                              Return box.Image.Size = New Size(app.F.infoMultiDisp(0).infoTriming.Width, app.F.infoMultiDisp(0).infoTriming.Height)
+                          End Function)
+            Run(Sub()
+                    Dim area = app.F.infoMultiDisp(0).infoTriming
+                    Assert.True(app.F.infoMultiDisp(0).enable)
+                    Assert.InRange(area.Width, 60S, 68S)
+                    Assert.Equal(New Size(area.Width, area.Height), box.Image.Size)
+                    Assert.Equal(app.F2.VideoSourcePlayer2.Location, shownAt)
+                    Click(app.F, "btnTriming_Monitor_Reset_Click")
+                    Assert.Equal("部分表示の設定を解除しました。", app.F.lblTrimingMonitor_Mes.Text)
+                    Assert.False(app.F.infoMultiDisp_Tmp(0).enable)
+                    Click(app.F, "btnTriming_Monitor_Click")
+                    Assert.Equal("カメラが動作していません。", app.F.lblTrimingMonitor_Mes.Text)
+                End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Sub CameraInfoListsControlsAndSizes()
         Using app = Started(2)
             Run(Sub()

@@ -42,6 +42,12 @@ Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>The forms belong to the UI thread; reaching them from another makes new ones.</summary>
+    Function OnUi(Of T)(form As T) As T
+        If Thread.CurrentThread IsNot worker Then Throw New InvalidOperationException("Forms are reached from Run only.")
+        Return form
+    End Function
+
     ''' <summary>Processes window messages for ms milliseconds, or until the condition holds.</summary>
     Function Pump(ms As Integer, Optional condition As Func(Of Boolean) = Nothing) As Boolean
         Dim clock = Stopwatch.StartNew()
