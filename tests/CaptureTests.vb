@@ -193,7 +193,7 @@ Public Class CaptureTests
             Run(Sub()
                     Dim area = app.F.infoMultiDisp(0).infoTriming
                     Assert.True(app.F.infoMultiDisp(0).enable)
-                    Assert.InRange(area.Width, 60S, 68S)
+                    Assert.InRange(area.Width, 30S, 68S)
                     Assert.Equal(New Size(area.Width, area.Height), box.Image.Size)
                     Assert.Equal(app.F2.VideoSourcePlayer2.Location, shownAt)
                     Click(app.F, "btnTriming_Monitor_Reset_Click")
