@@ -63,13 +63,6 @@ Public Class AviTests
         Return app
     End Function
 
-    ''' <summary>The name of the nth file (from 1) in the order the program read the folder.</summary>
-    Private Shared Function Nth(app As App, n As Integer) As String
-        Dim name As String = Nothing
-        Run(Sub() name = Path.GetFileNameWithoutExtension(CType(Field(Field(app.F, "infoMakeAvi"), "Files"), String())(n - 1)))
-        Return name
-    End Function
-
     <Fact>
     Sub MakesAviFromImageSequence()
         Using app = MovieApp(6)
@@ -82,10 +75,10 @@ Public Class AviTests
                     app.F.rbtnTimeStamp_LU.Checked = True
                     app.F.nudSize_TimeStamp.Value = 12
                     Click(app.F, "btnMakeAvi_Click")
-                    Assert.Equal("Aviファイル作成完了 :" & Nth(app, 2) & ".avi (0.0GB)", app.F.lblMesMakeAvi.Text)
+                    Assert.Equal("Aviファイル作成完了 :img_002.avi (0.0GB)", app.F.lblMesMakeAvi.Text)
                     Assert.Equal(5, app.F.pbarMakeAvi.Value)
                 End Sub)
-            Dim file = Path.Combine(app.Folder, "Cam1", Nth(app, 2) & ".avi")
+            Dim file = Path.Combine(app.Folder, "Cam1", "img_002.avi")
             ' Files 2, 4 and 6.
             Assert.Equal({3, 160, 120, 7, 3}, AviInfo(file))
             ' The stamp is drawn in red at the top left; the image is gray there otherwise.
@@ -113,7 +106,7 @@ Public Class AviTests
                     app.F.nudFilter_Threshold.Value = 200
                     Click(app.F, "btnMakeAvi_Click")
                 End Sub)
-            Dim file = Path.Combine(app.Folder, "Cam1", Nth(app, 1) & ".avi")
+            Dim file = Path.Combine(app.Folder, "Cam1", "img_001.avi")
             Assert.Equal({2, 100, 40, 5, 2}, AviInfo(file))
             Dim bytes = IO.File.ReadAllBytes(file)
             Dim firstFrame = System.Text.Encoding.ASCII.GetString(bytes).IndexOf("00db") + 8
@@ -143,9 +136,9 @@ Public Class AviTests
                     app.F.nudStep_MakeAvi.Value = 1
                     After(1, Sub() Click(app.F, "btnMakeAvi_Click"))
                     Click(app.F, "btnMakeAvi_Click")
-                    Assert.StartsWith("Aviファイル作成完了 :" & Nth(app, 1) & ".avi", app.F.lblMesMakeAvi.Text)
+                    Assert.StartsWith("Aviファイル作成完了 :img_001.avi", app.F.lblMesMakeAvi.Text)
                 End Sub)
-            Assert.InRange(AviInfo(Path.Combine(app.Folder, "Cam1", Nth(app, 1) & ".avi"))(0), 1, 7)
+            Assert.InRange(AviInfo(Path.Combine(app.Folder, "Cam1", "img_001.avi"))(0), 1, 7)
         End Using
     End Sub
 End Class

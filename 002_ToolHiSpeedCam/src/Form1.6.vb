@@ -430,7 +430,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' camNo is 0-based and maps to folder Cam1, Cam2 and so on. Returns Nothing with no folder
-    ''' path or a negative index. Frames follow the order of this array, and nothing is sorted here.
+    ''' path or a negative index. Frames follow the order of this array, sorted by file name.
     ''' </summary>
     Private Function getInfoFolderCam(camNo As Int16, extention As String) As String()
         If IsNothing(infoSystem.folderPath) Then
@@ -448,6 +448,8 @@ Partial Public Class Form1
         ' The folder is given with the system's own separator, so that the paths returned open
         ' with Image.FromFile too (Mono maps "\" for System.IO, not for GDI+).
         files = Directory.GetFiles((fnameCam1 & (camNo + 1).ToString).Replace("\", Path.DirectorySeparatorChar), "*." & extention)
+        ' Sorted by name, the order Windows lists them in; Mono lists a folder in no set order.
+        Array.Sort(files)
 
         Return files
 
