@@ -26,6 +26,13 @@ Class App
             End Sub)
     End Sub
 
+    ''' <summary>The program started, then taken behind the licence check.</summary>
+    Shared Function Started(cameras As Integer, Optional prepare As Action(Of String) = Nothing, Optional folder As String = Nothing) As App
+        Dim app As New App(cameras, prepare, folder)
+        app.BehindLicence()
+        Return app
+    End Function
+
     ReadOnly Property F As Form1
         Get
             Return OnUi(MyProject.Forms.Form1)

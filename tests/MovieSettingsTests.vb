@@ -3,9 +3,8 @@ Imports System.Drawing.Imaging
 ''' <summary>The 動画作成 settings panels on image files in Cam1, previewed in Form3.</summary>
 Public Class MovieSettingsTests
 
-    Private Shared Function Started(count As Integer) As App
-        Dim app As New App(2, Sub(folder) MakeImages(Path.Combine(folder, "Cam1"), count, ImageFormat.Png, "png"))
-        app.BehindLicence()
+    Private Shared Function ImagesApp(count As Integer) As App
+        Dim app = App.Started(2, Sub(folder) MakeImages(Path.Combine(folder, "Cam1"), count, ImageFormat.Png, "png"))
         Run(Sub() app.F.rbtnExtentionPNG_MakeAvi.Checked = True)
         Return app
     End Function
@@ -16,7 +15,7 @@ Public Class MovieSettingsTests
 
     <Fact>
     Sub TrimingStoresTheDraggedAreaAndShowsTheCrop()
-        Using app = Started(3)
+        Using app = ImagesApp(3)
             Run(Sub()
                     Click(app.F, "tsmMakeAviTriming_Click")
                     Assert.Equal(2S, app.F.dispPnlNo)
@@ -42,7 +41,7 @@ Public Class MovieSettingsTests
 
     <Fact>
     Sub ColourBarsUpdateThePreviewFromTheChangedStage()
-        Using app = Started(2)
+        Using app = ImagesApp(2)
             Run(Sub()
                     Click(app.F, "tsmMakeAviPropetr_Click")
                     Assert.Equal(3S, app.F.dispPnlNo)
@@ -65,7 +64,7 @@ Public Class MovieSettingsTests
 
     <Fact>
     Sub GrayFiltersShowThresholdAndEdges()
-        Using app = Started(2)
+        Using app = ImagesApp(2)
             Run(Sub()
                     Click(app.F, "tsmMakeAviFiletrGary_Click")
                     Assert.Equal(4S, app.F.dispPnlNo)
