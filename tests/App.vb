@@ -26,13 +26,6 @@ Class App
             End Sub)
     End Sub
 
-    ''' <summary>The program started, then taken behind the licence check.</summary>
-    Shared Function Started(cameras As Integer, Optional prepare As Action(Of String) = Nothing, Optional folder As String = Nothing) As App
-        Dim app As New App(cameras, prepare, folder)
-        app.BehindLicence()
-        Return app
-    End Function
-
     ReadOnly Property F As Form1
         Get
             Return OnUi(MyProject.Forms.Form1)
@@ -102,6 +95,13 @@ Class App
 End Class
 
 Module AppSteps
+    ''' <summary>The program started, then taken behind the licence check.</summary>
+    Function Started(cameras As Integer, Optional prepare As Action(Of String) = Nothing, Optional folder As String = Nothing) As App
+        Dim app As New App(cameras, prepare, folder)
+        app.BehindLicence()
+        Return app
+    End Function
+
     ''' <summary>Opens tile N's device dialog (btnCamNLayout) and chooses stand-in camera index.</summary>
     <Runtime.CompilerServices.Extension>
     Sub ChooseCamera(app As App, tile As Integer, index As Integer)

@@ -5,7 +5,7 @@ Public Class AviTests
 
     ''' <summary>撮影 with the first stand-in camera on tile 1, enabled and checked for saving.</summary>
     Private Shared Function RecordingApp(cameras As Integer) As App
-        Dim app = App.Started(cameras)
+        Dim app = Started(cameras)
         Run(Sub() Click(app.F, "tsmGatImg_Click"))
         app.ChooseCamera(1, 0)
         Run(Sub()
@@ -56,7 +56,7 @@ Public Class AviTests
     End Sub
 
     Private Shared Function MovieApp(count As Integer) As App
-        Dim app = App.Started(2, Sub(folder) MakeImages(Path.Combine(folder, "Cam1"), count, ImageFormat.Jpeg, "jpg"))
+        Dim app = Started(2, Sub(folder) MakeImages(Path.Combine(folder, "Cam1"), count, ImageFormat.Jpeg, "jpg"))
         Run(Sub() Click(app.F, "tsmMakeAviExe_Click"))
         Return app
     End Function

@@ -5,7 +5,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub CameraPropertiesAreShownAndSent()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub()
                     Click(app.F, "tsmGatImg_Click")
                     app.F.clbxDeviceList.SelectedIndex = 1
@@ -34,7 +34,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub PanelZeroUndoesASelection()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub()
                     app.F.clbxDeviceList.SelectedIndex = 1
                     Assert.Equal(0, app.F.clbxDeviceList.CheckedItems.Count)
@@ -44,7 +44,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub CaptureMenuPicksLayoutFromCameraCount()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub()
                     Click(app.F, "tsmGatImg_Click")
                     Assert.True(app.F.rbtn_2x1.Checked)
@@ -59,7 +59,7 @@ Public Class CaptureTests
                 End Sub)
         End Using
         For Each count In {1, 4, 6, 9}
-            Using app = App.Started(count)
+            Using app = Started(count)
                 Run(Sub() Click(app.F, "tsmGatImg_Click"))
                 Run(Sub() Assert.Equal(If(count = 1, 0S, If(count = 4, 2S, If(count = 6, 3S, 4S))), app.F2.VideoSourcePlayerLayoutNo))
             End Using
@@ -68,7 +68,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub TileGetsTheChosenCamera()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub() Click(app.F, "tsmGatImg_Click"))
             app.ChooseCamera(1, 1)
             Run(Sub()
@@ -81,7 +81,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub LiveViewShowsMovingFramesAndStops()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub() Click(app.F, "tsmGatImg_Click"))
             Run(Sub()
                     Click(app.F, "btmCamLive_Click")
@@ -123,7 +123,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub SavesImageSequenceWhileLive()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub()
                     Click(app.F, "tsmGatImg_Click")
                     Click(app.F, "Button2_Click")
@@ -149,7 +149,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub PartialViewShowsTheDrawnAreaOverTheChosenPlayer()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub() Click(app.F, "tsmGatImg_Click"))
             app.ChooseCamera(1, 0)
             app.ChooseCamera(2, 1)
@@ -201,7 +201,7 @@ Public Class CaptureTests
 
     <Fact>
     Sub CameraInfoListsControlsAndSizes()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Run(Sub()
                     Click(app.F, "カメラ情報ToolStripMenuItem_Click")
                     Dim text = app.F.tbxInfoCamList.Text

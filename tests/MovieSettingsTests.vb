@@ -4,7 +4,7 @@ Imports System.Drawing.Imaging
 Public Class MovieSettingsTests
 
     Private Shared Function ImagesApp(count As Integer) As App
-        Dim app = App.Started(2, Sub(folder) MakeImages(Path.Combine(folder, "Cam1"), count, ImageFormat.Png, "png"))
+        Dim app = Started(2, Sub(folder) MakeImages(Path.Combine(folder, "Cam1"), count, ImageFormat.Png, "png"))
         Run(Sub() app.F.rbtnExtentionPNG_MakeAvi.Checked = True)
         Return app
     End Function

@@ -17,7 +17,7 @@ Public Class SettingsTests
     Sub ChosenSaveFolderGetsCamFoldersAndFilesAreDeleted()
         Dim other = Path.Combine(Path.GetTempPath(), "hsc-save-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(other)
-        Using app = App.Started(2)
+        Using app = Started(2)
             app.Answered(Sub()
                              Click(app.F, "環境設定ToolStripMenuItem_Click")
                              Click(app.F, "btnSetting_FolderPath_Click")
@@ -45,7 +45,7 @@ Public Class SettingsTests
 
     <Fact>
     Sub AutomaticDeletionKeepsSaveMaxLessOne()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Dim cam1 = Path.Combine(app.Folder, "Cam1"), cam2 = Path.Combine(app.Folder, "Cam2")
             Touch(cam1, "1.jpg", "2.jpg", "3.jpg", "4.jpg", "5.jpg", "1.png", "2.png")
             Touch(cam2, "1.jpg")
@@ -67,7 +67,7 @@ Public Class SettingsTests
     <Fact>
     Sub SettingsAreSavedOnCloseAndRead()
         Dim folder = Path.Combine(Path.GetTempPath(), "hsc-conf-" & Guid.NewGuid().ToString("N"))
-        Using app = App.Started(2, folder:=folder)
+        Using app = Started(2, folder:=folder)
             Run(Sub()
                     app.F.nudSaveMax.Value = 7
                     app.F.cbxDel_PNG.Checked = True
@@ -113,7 +113,7 @@ Public Class SettingsTests
 
     <Fact>
     Sub HelpShowsNameVersionAndContact()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Assert.Equal({"Camモニター" & vbCrLf & "Ver.0.11" & vbCrLf & "support@vendor.example"},
                          app.Answered(Sub() Click(app.F, "ToolStripLabel3_Click")))
         End Using
@@ -121,7 +121,7 @@ Public Class SettingsTests
 
     <Fact>
     Sub TrialEndStopsEverything()
-        Using app = App.Started(2)
+        Using app = Started(2)
             Dim seen = app.Answered(Sub()
                                         Click(app.F, "tsmGatImg_Click")
                                         app.F.InfoSaveFile.start = True
@@ -142,7 +142,7 @@ Public Class SettingsTests
     <Fact>
     Sub LicenceDialogWritesAFileThisProgramDoesNotAccept()
         Dim folder = Path.Combine(Path.GetTempPath(), "hsc-lic-" & Guid.NewGuid().ToString("N"))
-        Using app = App.Started(2, folder:=folder)
+        Using app = Started(2, folder:=folder)
             Run(Sub()
                     Dim dialog = ToolHiSpeedCam.My.MyProject.Forms.Form_License
                     dialog.Show()
