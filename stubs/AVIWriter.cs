@@ -10,7 +10,7 @@ using System.Text;
 
 namespace AForge.Video.VFW
 {
-    public class AVIWriter : IDisposable
+    public class AVIWriter
     {
         FileStream file;
         BinaryWriter writer;
@@ -125,8 +125,6 @@ namespace AForge.Video.VFW
                 file = null;
             }
         }
-
-        public void Dispose() { Close(); }
 
         void Fourcc(string code) { writer.Write(Encoding.ASCII.GetBytes(code)); }
 

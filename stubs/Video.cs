@@ -20,7 +20,6 @@ namespace AForge.Video
         bool IsRunning { get; }
         void Start();
         void SignalToStop();
-        void WaitForStop();
         void Stop();
     }
 }
