@@ -123,7 +123,8 @@ namespace AForge.Video.DirectShow
             var stopped = (ManualResetEvent)stop;
             long frameNo = 0;
             var clock = new System.Diagnostics.Stopwatch();
-            using (var font = new Font(FontFamily.GenericSansSerif, 14))
+            // Shapes only: libgdiplus's text code is not safe on several threads at once under Mono.
+            using (var mark = new SolidBrush(Color.White))
             {
                 do
                 {
@@ -133,7 +134,9 @@ namespace AForge.Video.DirectShow
                     using (var g = Graphics.FromImage(frame))
                     {
                         g.Clear(Color.FromArgb(40 * number % 256, (int)(frameNo * 4 % 256), 120));
-                        g.DrawString("Cam" + number + " #" + frameNo, font, Brushes.White, 4, 4);
+                        // The camera's number as that many small squares, the frame counter as a moving block.
+                        for (int i = 0; i < number; i++) g.FillRectangle(mark, 4 + i * 12, 4, 8, 8);
+                        g.FillRectangle(mark, 4 + (int)(frameNo * 4 % Math.Max(1, mode.FrameSize.Width - 20)), 16, 12, 8);
                     }
                     frameNo++;
                     try
