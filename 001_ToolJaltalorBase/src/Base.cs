@@ -8,7 +8,8 @@ namespace ToolJaltalorBase
     {
         public Base()
         {
-
+            // Seeds Rnd from the clock, so each run gets its own sequence.
+            VBMath.Randomize();
         }
         public int intRnd(int min, int max)
         {

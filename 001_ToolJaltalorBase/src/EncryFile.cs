@@ -20,9 +20,12 @@ namespace ToolJaltalorBase
             var sbWritingText = new StringBuilder();
             try
             {
-                sbWritingText.Append(EncryptString(str, passWord));
-                sw.WriteLine(sbWritingText.ToString());
-                sw.Close();
+                using (sw)
+                {
+                    sbWritingText.Append(EncryptString(str, passWord));
+                    sw.WriteLine(sbWritingText.ToString());
+                    sw.Close();
+                }
                 returnValue = true;
             }
             catch (Exception ex)
@@ -48,9 +51,11 @@ namespace ToolJaltalorBase
             bool returnValue;
             try
             {
-                var sr = new System.IO.StreamReader(Filepath, Encoding.GetEncoding("Shift_Jis"));
-                str = sr.ReadToEnd();
-                sr.Close();
+                using (var sr = new System.IO.StreamReader(Filepath, Encoding.GetEncoding("Shift_Jis")))
+                {
+                    str = sr.ReadToEnd();
+                    sr.Close();
+                }
             }
             catch (Exception ex)
             {
@@ -65,9 +70,11 @@ namespace ToolJaltalorBase
             bool returnValue;
             try
             {
-                var sw = new System.IO.StreamWriter(Filepath, false, Encoding.GetEncoding("Shift_Jis"));
-                sw.WriteLine(str);
-                sw.Close();
+                using (var sw = new System.IO.StreamWriter(Filepath, false, Encoding.GetEncoding("Shift_Jis")))
+                {
+                    sw.WriteLine(str);
+                    sw.Close();
+                }
             }
             catch (Exception ex)
             {
