@@ -108,8 +108,11 @@ namespace AForge.Video.DirectShow
         {
             if (IsRunning) return;
             stopEvent = new ManualResetEvent(false);
-            thread = new Thread(Capture) { IsBackground = true, Name = Source };
-            thread.Start(stopEvent);
+            // Like a device, the resolution is taken at start; a later change waits for the next start.
+            var stopped = stopEvent;
+            var mode = VideoResolution;
+            thread = new Thread(() => Capture(stopped, mode)) { IsBackground = true, Name = Source };
+            thread.Start();
         }
 
         public void SignalToStop() { if (stopEvent != null) stopEvent.Set(); }
@@ -118,9 +121,8 @@ namespace AForge.Video.DirectShow
 
         public void Stop() { SignalToStop(); WaitForStop(); }
 
-        void Capture(object stop)
+        void Capture(ManualResetEvent stopped, VideoCapabilities mode)
         {
-            var stopped = (ManualResetEvent)stop;
             long frameNo = 0;
             var clock = new System.Diagnostics.Stopwatch();
             // Shapes only: libgdiplus's text code is not safe on several threads at once under Mono.
@@ -129,7 +131,6 @@ namespace AForge.Video.DirectShow
                 do
                 {
                     clock.Restart();
-                    var mode = VideoResolution;
                     var frame = new Bitmap(mode.FrameSize.Width, mode.FrameSize.Height, PixelFormat.Format24bppRgb);
                     using (var g = Graphics.FromImage(frame))
                     {

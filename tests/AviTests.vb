@@ -105,11 +105,18 @@ Public Class AviTests
                     Click(app.F, "btnMakeAvi_Click")
                 End Sub)
             Dim file = Path.Combine(app.Folder, "Cam1", "img_001.avi")
-            Assert.Equal({2, 100, 40, 5, 2}, AviInfo(file))
+            Assert.Equal({2, 98, 40, 5, 2}, AviInfo(file))
             Dim bytes = IO.File.ReadAllBytes(file)
             Dim firstFrame = System.Text.Encoding.ASCII.GetString(bytes).IndexOf("00db") + 8
-            ' The crop lies inside the white block, which the threshold keeps white.
-            Assert.Equal(255, bytes(firstFrame + 20 * 300 + 150))
+            ' The crop lies inside the white block, which the threshold keeps white (rows of 296 bytes).
+            Assert.Equal(255, bytes(firstFrame + 20 * 296 + 150))
+            ' An odd width that reaches the image's right edge.
+            Run(Sub()
+                    app.F.trimingFilter_cam(0).X = 221
+                    app.F.trimingFilter_cam(0).Width = 99
+                    Click(app.F, "btnMakeAvi_Click")
+                End Sub)
+            Assert.Equal({2, 98, 40}, AviInfo(file).Take(3))
         End Using
     End Sub
 
@@ -120,6 +127,19 @@ Public Class AviTests
                     Click(app.F, "btnMakeAvi_Click")
                     Assert.Equal("Aviファイル作成完了 :img_001.avi (0.0GB)", app.F.lblMesMakeAvi.Text)
                     app.F.nudCamFolderNo.Value = 2
+                    Click(app.F, "btnMakeAvi_Click")
+                    Assert.Equal("Aviファイル作成エラー ", app.F.lblMesMakeAvi.Text)
+                End Sub)
+            Assert.Equal(1, AviInfo(Path.Combine(app.Folder, "Cam1", "img_001.avi"))(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub UnreadableImageEndsTheFileAfterTheFramesBefore()
+        Using app = MovieApp(3)
+            IO.File.WriteAllText(Path.Combine(app.Folder, "Cam1", "img_002.jpg"), "not an image")
+            Run(Sub()
+                    app.F.nudStep_MakeAvi.Value = 1
                     Click(app.F, "btnMakeAvi_Click")
                     Assert.Equal("Aviファイル作成エラー ", app.F.lblMesMakeAvi.Text)
                 End Sub)

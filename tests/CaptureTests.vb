@@ -5,8 +5,12 @@ Public Class CaptureTests
 
     <Fact>
     Sub CameraPropertiesAreShownAndSent()
+        Dim first As New VideoCaptureDevice("@device:stub:cam1")
+        first.SetCameraProperty(CameraControlProperty.Zoom, 250, CameraControlFlags.None)
         Using app = Started(2)
             Run(Sub()
+                    ' The first camera's own zoom, not the end of the new range that clamped the control.
+                    Assert.Equal(250D, app.F.nudZoomVal.Value)
                     Click(app.F, "tsmGatImg_Click")
                     app.F.clbxDeviceList.SelectedIndex = 1
                     Assert.Equal(3, app.F.clbxFrame.Items.Count)
@@ -29,6 +33,25 @@ Public Class CaptureTests
             cam.GetCameraProperty(CameraControlProperty.Zoom, zoom, Nothing)
             cam.GetCameraProperty(CameraControlProperty.Focus, focus, Nothing)
             Assert.Equal({200, 120}, {zoom, focus})
+            first.GetCameraProperty(CameraControlProperty.Zoom, zoom, Nothing)
+            Assert.Equal(250, zoom)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub UnpluggedCamerasLeaveTheListUsable()
+        Using app = Started(2)
+            Run(Sub()
+                    Click(app.F, "tsmGatImg_Click")
+                    Environment.SetEnvironmentVariable(FilterInfoCollection.CountVariable, "1")
+                    app.F.clbxDeviceList.SelectedIndex = 1
+                    Assert.Equal(1, app.F.clbxDeviceList.Items.Count)
+                    Environment.SetEnvironmentVariable(FilterInfoCollection.CountVariable, "0")
+                    app.F.clbxDeviceList.SelectedIndex = 0
+                    Assert.Equal(0, app.F.clbxDeviceList.Items.Count)
+                    Click(app.F, "tsmGetImg_Triming_Click")
+                    Assert.Equal(10S, app.F.dispPnlNo)
+                End Sub)
         End Using
     End Sub
 
@@ -137,7 +160,10 @@ Public Class CaptureTests
                     app.F.numSaveImgFileNum.Value = 5
                 End Sub)
             app.WhileLive(Sub() Click(app.F, "Button2_Click"), Function() Not app.F.InfoSaveFile.start)
-            Run(Sub() Assert.Equal("撮影枚数： 5", app.F.lblMes_GatImg.Text))
+            Run(Sub()
+                    Assert.Equal("撮影枚数： 5", app.F.lblMes_GatImg.Text)
+                    Assert.True(Disposed(CType(Field(app.F, "bmp"), Bitmap())(0)))
+                End Sub)
             Dim files = Directory.GetFiles(Path.Combine(app.Folder, "Cam1"), "*.png")
             Assert.Equal(5, files.Length)
             Assert.Matches("Cam1_\d{6}_\d{6}_\d{3}\.png$", files(0))
@@ -195,7 +221,43 @@ Public Class CaptureTests
                     Assert.False(app.F.infoMultiDisp_Tmp(0).enable)
                     Click(app.F, "btnTriming_Monitor_Click")
                     Assert.Equal("カメラが動作していません。", app.F.lblTrimingMonitor_Mes.Text)
+                    Click(app.F, "btnTriming_Monitor_Click")
+                    Assert.Equal("カメラが動作していません。", app.F.lblTrimingMonitor_Mes.Text)
                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub PartialViewReleasesReplacedFrames()
+        Using app = Started(2)
+            Run(Sub() Click(app.F, "tsmGatImg_Click"))
+            app.ChooseCamera(1, 0)
+            Run(Sub() app.F.cbxCam1_Enable.Checked = True)
+            Dim first As Image = Nothing, polls = 0
+            Dim cropReleased, frameReleased, lastCropKept As Boolean
+            app.WhileLive(Sub()
+                              app.F.infoMultiDisp(0).enable = True
+                              app.F.infoMultiDisp(0).camNo = 1
+                              app.F.infoMultiDisp(0).infoTriming = New Form1._Triming_Filter With {.posMouseUp = New Point(60, 50), .X = 10, .Y = 10, .Width = 50, .Height = 40}
+                          End Sub,
+                          Function()
+                              Dim shown = app.F2.pbxImgTriming1.Image
+                              If first Is Nothing OrElse shown Is first Then
+                                  first = shown
+                                  Return False
+                              End If
+                              polls += 1
+                              If polls = 1 Then
+                                  cropReleased = Disposed(first)
+                                  ' Partly outside the 320 x 240 frame: no crop, and the grabbed frame is released.
+                                  app.F.infoMultiDisp(0).infoTriming.X = 300
+                                  Return False
+                              End If
+                              frameReleased = Disposed(CType(Field(app.F2, "bmpOrg"), Bitmap))
+                              lastCropKept = Not Disposed(shown)
+                              Return polls = 4
+                          End Function)
+            Assert.Equal({True, True, True}, {cropReleased, frameReleased, lastCropKept})
         End Using
     End Sub
 

@@ -33,6 +33,12 @@ Public Class MovieSettingsTests
                     Assert.InRange(area.Width, 40S, 84S)
                     Assert.InRange(area.Height, 15S, 35S)
                     Assert.Equal(Color.FromArgb(255, 0, 0), Shown(app).GetPixel(area.X, area.Y + 5))
+                    Dim drawn = Shown(app)
+                    app.F.flgWrite_Triming = True
+                    CallPrivate(app.F3, "mouse_Move", Nothing, EventArgs.Empty)
+                    app.F.flgWrite_Triming = False
+                    Assert.True(Disposed(drawn))
+                    Assert.False(Disposed(area.ImgFilter_Original))
                     Click(app.F, "Button2_Click_1")
                     Assert.Equal(New Size(area.Width, area.Height), Shown(app).Size)
                 End Sub)

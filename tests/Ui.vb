@@ -115,6 +115,15 @@ Module Ui
         Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
     End Function
 
+    ''' <summary>True once an image has been disposed (its size can no longer be read).</summary>
+    Function Disposed(img As Image) As Boolean
+        Try
+            Return img.Width < 0
+        Catch ex As ArgumentException
+            Return True
+        End Try
+    End Function
+
     ''' <summary>Raises a control's event handler of the program with empty arguments.</summary>
     Sub Click(target As Object, handler As String)
         CallPrivate(target, handler, Nothing, EventArgs.Empty)

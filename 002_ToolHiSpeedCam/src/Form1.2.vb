@@ -98,41 +98,41 @@ Partial Public Class Form1
 
 
     Private Sub StopVideoSourcePlayer()
-        ' An exception from any player skips all players after it.
+        ' A player with no source assigned is passed over.
         Try
-            If Form2.VideoSourcePlayer1.VideoSource IsNot (Form2.VideoSourcePlayer1.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer1.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer1.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer2.VideoSource IsNot (Form2.VideoSourcePlayer2.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer2.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer2.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer3.VideoSource IsNot (Form2.VideoSourcePlayer3.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer3.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer3.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer4.VideoSource IsNot (Form2.VideoSourcePlayer4.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer4.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer4.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer5.VideoSource IsNot (Form2.VideoSourcePlayer5.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer5.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer5.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer6.VideoSource IsNot (Form2.VideoSourcePlayer6.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer6.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer6.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer7.VideoSource IsNot (Form2.VideoSourcePlayer7.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer7.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer7.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer8.VideoSource IsNot (Form2.VideoSourcePlayer8.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer8.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer8.VideoSource.SignalToStop()
             End If
 
-            If Form2.VideoSourcePlayer9.VideoSource IsNot (Form2.VideoSourcePlayer9.VideoSource.IsRunning & "") Then
+            If Form2.VideoSourcePlayer9.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer9.VideoSource.SignalToStop()
             End If
         Catch ex As Exception
@@ -144,39 +144,39 @@ Partial Public Class Form1
     Private Sub StartVideoSourcePlayer()
 
         Try
-            If Form2.VideoSourcePlayer1.VideoSource IsNot ((Not Form2.VideoSourcePlayer1.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer1.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer1.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer2.VideoSource IsNot ((Not Form2.VideoSourcePlayer2.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer2.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer2.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer3.VideoSource IsNot ((Not Form2.VideoSourcePlayer3.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer3.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer3.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer4.VideoSource IsNot ((Not Form2.VideoSourcePlayer4.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer4.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer4.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer5.VideoSource IsNot ((Not Form2.VideoSourcePlayer5.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer5.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer5.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer6.VideoSource IsNot ((Not Form2.VideoSourcePlayer6.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer6.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer6.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer7.VideoSource IsNot ((Not Form2.VideoSourcePlayer7.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer7.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer7.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer8.VideoSource IsNot ((Not Form2.VideoSourcePlayer8.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer8.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer8.VideoSource.Start()
             End If
 
-            If Form2.VideoSourcePlayer9.VideoSource IsNot ((Not Form2.VideoSourcePlayer9.VideoSource.IsRunning) & "") Then
+            If Form2.VideoSourcePlayer9.VideoSource IsNot Nothing Then
                 Form2.VideoSourcePlayer9.VideoSource.Start()
             End If
         Catch ex As Exception

@@ -308,6 +308,8 @@ Partial Public Class Form1
                 Catch ex As Exception
                     'ファイル保存で例外が発生
                 End Try
+                ' The grabbed frame is a copy made for this save alone.
+                bmp(camNo)?.Dispose()
             End If
 
         Catch ex As Exception

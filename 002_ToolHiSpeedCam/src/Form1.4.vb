@@ -14,6 +14,9 @@ Imports AForge.Imaging
 Partial Public Class Form1
     Inherits Form
 
+    ' Set while dispCamInfo loads a camera's ranges and values into the controls.
+    Private loadingCamInfo As Boolean
+
     ''' <summary>
     ''' Shows camera camNo. It rebuilds the device list, checks camNo, and loads each control's
     ''' range and value from the driver.
@@ -26,11 +29,6 @@ Partial Public Class Form1
             Dim VideoCaptureDeviceList As FilterInfoCollection _
             = New AForge.Video.DirectShow.FilterInfoCollection(FilterCategory.VideoInputDevice)
 
-            Dim vcd As VideoCaptureDevice = New VideoCaptureDevice(VideoCaptureDeviceList(camNo).MonikerString)
-
-            GetCameraProperty(camNo)
-
-
             clbxDeviceList.Items.Clear()
             ' The list is filled from a fresh enumeration, so its positions match the indexes of
             ' VideoCaptureDeviceList at this moment.
@@ -38,14 +36,20 @@ Partial Public Class Form1
                 clbxDeviceList.Items.Add(VideoCaptureDeviceList(i).Name)
             Next i
 
+            ' The device is opened only after this check, so an entry left from a list filled
+            ' before a camera was unplugged reads nothing.
             If camNo < VideoCaptureDeviceList.Count Then
+                Dim vcd As VideoCaptureDevice = New VideoCaptureDevice(VideoCaptureDeviceList(camNo).MonikerString)
 
-                ' The checkbox is set before any Value below is assigned, because setProperty
-                ' sends to the first checked entry. Clearing the list above leaves camNo as the
-                ' only checked one.
+                GetCameraProperty(camNo)
+
+                ' setProperty sends later changes to the first checked entry. Clearing the list
+                ' above leaves camNo as the only checked one.
                 clbxDeviceList.SetItemChecked(camNo, True)
 
-
+                ' Narrowing a range can clamp a control's Value; the handlers ignore that while
+                ' loading, so the value just read is neither overwritten nor sent back.
+                loadingCamInfo = True
                 Try
                     ' A property the driver cannot report returns False, and its controls are
                     ' hidden rather than left holding the previous camera's range.
@@ -59,11 +63,10 @@ Partial Public Class Form1
                         Me.lblRangeExposure.Text = String.Format("(min:{0,4:N0}  max:{1,4:N0})",
                                                PropertyCam.Exposure.minValue, PropertyCam.Exposure.maxValue, PropertyCam.Exposure.stepSize, PropertyCam.Exposure.defaultValue, PropertyCam.Exposure.controlFlag) & vbCrLf
 
-                        ' Setting Value raises NudExposureVal_ValueChanged whenever the number
-                        ' differs, and that handler sends it to the camera through setProperty.
-                        ' The list was just rebuilt with only camNo checked, so the value goes to
-                        ' this camera. Value must lie within the range just set; otherwise it
-                        ' throws, and the Catch below skips every later property and SetTbar.
+                        ' Setting Value shows the camera's own value; NudExposureVal_ValueChanged
+                        ' sends nothing while loadingCamInfo is set. Value must lie within the
+                        ' range just set; otherwise it throws, and the Catch below skips every
+                        ' later property and SetTbar.
                         Me.NudExposureVal.Value = PropertyCam.Exposure.val
                         NudExposureVal.Visible = True
                         Me.lblRangeExposure.Visible = True
@@ -200,6 +203,7 @@ Partial Public Class Form1
 
                 Catch ex As Exception
                 End Try
+                loadingCamInfo = False
 
             End If
         End If
@@ -281,6 +285,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub NudExposureVal_ValueChanged(sender As Object, e As EventArgs) Handles NudExposureVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         ' NumericUpDown.Value is a Decimal. It reaches the Integer parameter of setProperty
         ' through implicit conversion, which rounds halves to even.
         PropertyCam.Exposure.val = NudExposureVal.Value
@@ -288,31 +293,37 @@ Partial Public Class Form1
     End Sub
 
     Private Sub nudFocusVal_ValueChanged(sender As Object, e As EventArgs) Handles nudFocusVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         PropertyCam.Focus.val = nudFocusVal.Value
         setProperty(CameraControlProperty.Focus, PropertyCam.Focus.val)
     End Sub
 
     Private Sub nudIrisVal_ValueChanged(sender As Object, e As EventArgs) Handles nudIrisVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         PropertyCam.Iris.val = nudIrisVal.Value
         setProperty(CameraControlProperty.Iris, PropertyCam.Iris.val)
     End Sub
 
     Private Sub nudPanVal_ValueChanged(sender As Object, e As EventArgs) Handles nudPanVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         PropertyCam.Pan.val = nudPanVal.Value
         setProperty(CameraControlProperty.Pan, PropertyCam.Pan.val)
     End Sub
 
     Private Sub nudRollVal_ValueChanged(sender As Object, e As EventArgs) Handles nudRollVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         PropertyCam.Roll.val = nudRollVal.Value
         setProperty(CameraControlProperty.Roll, PropertyCam.Roll.val)
     End Sub
 
     Private Sub nudTiltVal_ValueChanged(sender As Object, e As EventArgs) Handles nudTiltVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         PropertyCam.Tilt.val = nudTiltVal.Value
         setProperty(CameraControlProperty.Tilt, PropertyCam.Tilt.val)
     End Sub
 
     Private Sub nudZoomVal_ValueChanged(sender As Object, e As EventArgs) Handles nudZoomVal.ValueChanged
+        If loadingCamInfo Then Exit Sub
         PropertyCam.Zoom.val = nudZoomVal.Value
         setProperty(CameraControlProperty.Zoom, PropertyCam.Zoom.val)
     End Sub

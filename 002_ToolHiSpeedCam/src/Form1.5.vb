@@ -44,11 +44,10 @@ Partial Public Class Form1
 
 #Region "カメラ選択"
     Private Sub btnCam1Layout_Click(sender As Object, e As EventArgs) Handles btnCam1Layout.Click
-        ' This is enabled before the dialog opens, so the check box becomes usable even when the
-        ' dialog is cancelled.
-        cbxCam1_Enable.Enabled = True                                           'カメラ選択後からチェックBOX有効     
-
+        ' The check box becomes usable once a camera is chosen; a cancelled dialog leaves it as it
+        ' was.
         If VForm1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam1_Enable.Enabled = True                                           'カメラ選択後からチェックBOX有効     
             'VideoSource取得
             Form2.VideoSourcePlayer1.VideoSource = VForm1.VideoDevice
             ' The live player and infoVideoSource_Live share VForm1.VideoDevice. saveAvi gets its
@@ -77,9 +76,8 @@ Partial Public Class Form1
     ''' Same steps as camera 1, using VForm2, VideoSourcePlayer2 and index 1.
     ''' </summary>
     Private Sub btnCam2Layout_Click(sender As Object, e As EventArgs) Handles btnCam2Layout.Click
-        cbxCam2_Enable.Enabled = True
-
         If VForm2.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam2_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer2.VideoSource = VForm2.VideoDevice
             infoVideoSource_Live(1) = VForm2.VideoDevice
@@ -101,9 +99,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub btnCam3Layout_Click(sender As Object, e As EventArgs) Handles btnCam3Layout.Click
-        cbxCam3_Enable.Enabled = True
-
         If VForm3.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam3_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer3.VideoSource = VForm3.VideoDevice
             infoVideoSource_Live(2) = VForm3.VideoDevice
@@ -128,9 +125,8 @@ Partial Public Class Form1
     ''' From camera 4 on, Triming_Monitor_Reset is not called after a selection.
     ''' </summary>
     Private Sub btnCam4Layout_Click(sender As Object, e As EventArgs) Handles btnCam4Layout.Click
-        cbxCam4_Enable.Enabled = True
-
         If VForm4.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam4_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer4.VideoSource = VForm4.VideoDevice
             infoVideoSource_Live(3) = VForm4.VideoDevice
@@ -150,9 +146,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub btnCam5Layout_Click(sender As Object, e As EventArgs) Handles btnCam5Layout.Click
-        cbxCam5_Enable.Enabled = True
-
         If VForm5.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam5_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer5.VideoSource = VForm5.VideoDevice
             infoVideoSource_Live(4) = VForm5.VideoDevice
@@ -172,9 +167,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub btnCam6Layout_Click(sender As Object, e As EventArgs) Handles btnCam6Layout.Click
-        cbxCam6_Enable.Enabled = True
-
         If VForm6.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam6_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer6.VideoSource = VForm6.VideoDevice
             infoVideoSource_Live(5) = VForm6.VideoDevice
@@ -194,9 +188,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub btnCam7Layout_Click(sender As Object, e As EventArgs) Handles btnCam7Layout.Click
-        cbxCam7_Enable.Enabled = True
-
         If VForm7.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam7_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer7.VideoSource = VForm7.VideoDevice
             infoVideoSource_Live(6) = VForm7.VideoDevice
@@ -216,9 +209,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub btnCam8Layout_Click(sender As Object, e As EventArgs) Handles btnCam8Layout.Click
-        cbxCam8_Enable.Enabled = True
-
         If VForm8.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam8_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer8.VideoSource = VForm8.VideoDevice
             infoVideoSource_Live(7) = VForm8.VideoDevice
@@ -238,9 +230,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub btnCam9Layout_Click(sender As Object, e As EventArgs) Handles btnCam9Layout.Click
-        cbxCam9_Enable.Enabled = True
-
         If VForm9.ShowDialog = Windows.Forms.DialogResult.OK Then
+            cbxCam9_Enable.Enabled = True
             'VideoSource取得
             Form2.VideoSourcePlayer9.VideoSource = VForm9.VideoDevice
             infoVideoSource_Live(8) = VForm9.VideoDevice
@@ -473,14 +464,12 @@ Partial Public Class Form1
                 Try
                     '削除
                     System.IO.File.Delete(fileData(i))
+                    ' Only a file that was deleted is counted. sum is a Short; going past 32767
+                    ' raises OverflowException, which this Catch drops.
+                    sum += 1        '削除数のカウント
                 Catch ex As Exception
 
                 End Try
-
-                ' sum counts attempts, not successes: a file whose Delete throws is still counted.
-                ' sum is a Short, so going past 32767 raises OverflowException, which reaches the
-                ' caller's Catch.
-                sum += 1        '削除数のカウント
             Next i
         Next
 

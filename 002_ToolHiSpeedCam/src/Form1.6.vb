@@ -72,8 +72,8 @@ Partial Public Class Form1
 
         Dim imgs As Drawing.Image = Nothing
 
-        Dim bmp As Drawing.Bitmap
-        Dim gr As System.Drawing.Graphics
+        Dim bmp As Drawing.Bitmap = Nothing
+        Dim gr As System.Drawing.Graphics = Nothing
         Dim posTimeStamp As New Drawing.Point
 
         Dim _pen As New Drawing.Pen(infoMakeAvi.TimeStamp.col, 2)
@@ -90,14 +90,15 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
 
-        ' Rounds the crop width and height up to even, for example 639 x 481 becomes 640 x 482.
-        ' This edits the stored trim rectangle itself, so the change stays after this call.
+        ' Rounds the crop width and height down to even, for example 639 x 481 becomes 638 x 480,
+        ' so a crop that reaches the image's right or bottom edge stays inside the image. This
+        ' edits the stored trim rectangle itself, so the change stays after this call.
         With trimingFilter_cam(Convert.ToInt32(nudCamFolderNo.Value - 1))
             If 1 = .Width Mod 2 Then
-                .Width += 1
+                .Width -= 1
             End If
             If 1 = .Height Mod 2 Then
-                .Height += 1
+                .Height -= 1
             End If
         End With
         Dim clipRect As New Rectangle(trimingFilter_cam(Convert.ToInt32(nudCamFolderNo.Value - 1)).X, trimingFilter_cam(Convert.ToInt32(nudCamFolderNo.Value - 1)).Y, trimingFilter_cam(Convert.ToInt32(nudCamFolderNo.Value - 1)).Width, trimingFilter_cam(Convert.ToInt32(nudCamFolderNo.Value - 1)).Height)
@@ -193,12 +194,15 @@ Partial Public Class Form1
                         tmpBitmap.Dispose()
                     End If
                     ' The Non button selects the colour chain. Any other choice sends the frame
-                    ' through the gray chain.
+                    ' through the gray chain. The unfiltered frame is released once a filter has
+                    ' made a new image from it.
+                    Dim imgUnfiltered As Drawing.Image = imgs
                     If rbtnfilter_Non.Checked Then
                         imgs = exeFilter_Color(imgs)
                     Else
                         imgs = exeFilter_Gray(imgs)
                     End If
+                    If imgUnfiltered IsNot imgs Then imgUnfiltered.Dispose()
 
                     gr.DrawImage(imgs, 0, 0, sizeAvi.Width, sizeAvi.Height)
 
@@ -212,6 +216,8 @@ Partial Public Class Form1
                 Catch ex As Exception
                     lblMesMakeAvi.Text = "動画作成中にエラー発生 (FileNo." & fileIndex & ")"
                     imgs.Dispose()
+                    ' The frames written so far are kept in a finished file.
+                    _AVwriter(camNo).Close()
                     makeAvi = 0
                     Exit Function
                 Finally
@@ -255,6 +261,9 @@ Partial Public Class Form1
         Finally
             _pen.Dispose()
             _font.Dispose()
+            _sb.Dispose()
+            gr?.Dispose()
+            bmp?.Dispose()
         End Try
 
         ' Length in bytes after Close, read fresh.
@@ -267,7 +276,8 @@ Partial Public Class Form1
     ''' Preview chain that caches each stage in imgBuff: 0 source, 1 gamma, 2 contrast, 3
     ''' brightness, 4 saturation. changeNo names the first stage whose input changed, and earlier
     ''' stages are reused. Saturation is always redone. For example, a contrast move sets changeNo
-    ''' 2, so buffers 0 and 1 are reused and 2 to 4 are rebuilt.
+    ''' 2, so buffers 0 and 1 are reused and 2 to 4 are rebuilt. A rebuilt stage 1 to 3 releases
+    ''' the image it replaces; stage 4 is the one handed out.
     ''' </summary>
     Private Function exeFilterFast_Col(fileNo As Int16, ByRef img As Drawing.Image) As Boolean
         Application.DoEvents()
@@ -300,6 +310,7 @@ Partial Public Class Form1
         If filterControl.changeNo < 2 Or IsNothing(filterControl.imgBuff(1)) Then
             Dim gammaCorrection As New AForge.Imaging.Filters.GammaCorrection(infoMakeAvi.Filter.Gamma)
             fileCnt = 1
+            filterControl.imgBuff(fileCnt)?.Dispose()
             filterControl.imgBuff(fileCnt) = gammaCorrection.Apply(filterControl.imgBuff(0)) '入力画像                    
         End If
 
@@ -311,6 +322,7 @@ Partial Public Class Form1
         If filterControl.changeNo < 3 Or IsNothing(filterControl.imgBuff(2)) Then
             Dim ContrastCorrection = New AForge.Imaging.Filters.ContrastCorrection(infoMakeAvi.Filter.Contrast)
             fileCnt = 2
+            filterControl.imgBuff(fileCnt)?.Dispose()
             filterControl.imgBuff(fileCnt) = ContrastCorrection.Apply(filterControl.imgBuff(1)) '入力画像
         End If
 
@@ -322,6 +334,7 @@ Partial Public Class Form1
         If filterControl.changeNo < 4 Or IsNothing(filterControl.imgBuff(3)) Then
             Dim brightnessCorrection = New AForge.Imaging.Filters.BrightnessCorrection(infoMakeAvi.Filter.Brightness)
             fileCnt = 3
+            filterControl.imgBuff(fileCnt)?.Dispose()
             filterControl.imgBuff(fileCnt) = brightnessCorrection.Apply(filterControl.imgBuff(2)) 'フィルタ前の画像
         End If
 
@@ -373,7 +386,9 @@ Partial Public Class Form1
                 Application.DoEvents()
 
                 Dim CannyEdgeDetector As New AForge.Imaging.Filters.CannyEdgeDetector(infoMakeAvi.Filter.ThthresholdLo, infoMakeAvi.Filter.ThthresholdHi, infoMakeAvi.Filter.Sigma)
+                Dim grayImg As Drawing.Image = img
                 img = CannyEdgeDetector.Apply(img)
+                grayImg.Dispose()
 
                 rbtnFilter_edge.ForeColor = SystemColors.HighlightText
             ElseIf infoMakeAvi.Filter.thresFilter Then
@@ -381,7 +396,9 @@ Partial Public Class Form1
                 Application.DoEvents()
 
                 Dim Threshold As New AForge.Imaging.Filters.Threshold(infoMakeAvi.Filter.Threshold)
+                Dim grayImg As Drawing.Image = img
                 img = Threshold.Apply(img)
+                grayImg.Dispose()
 
                 rbtnFilter_thres.ForeColor = SystemColors.HighlightText
             End If
@@ -404,18 +421,24 @@ Partial Public Class Form1
         '-----------------------------------------
         Dim gammaCorrection1 As New AForge.Imaging.Filters.GammaCorrection(infoMakeAvi.Filter.Gamma)
         img = gammaCorrection1.Apply(img) '入力画像                    
+        ' Each later stage releases the one before it; the caller keeps the input image.
+        Dim prevStage As Drawing.Image = img
         '-----------------------------------------------------------
         'コントラスト補正
         '   Contrast ・・・ -255～255の範囲のコントラスト補正値
         '-----------------------------------------------------------
         Dim ContrastCorrection1 = New AForge.Imaging.Filters.ContrastCorrection(infoMakeAvi.Filter.Contrast)
         img = ContrastCorrection1.Apply(img) '入力画像
+        prevStage.Dispose()
+        prevStage = img
         '---------------------------------------
         'ブライトネス補正
         '   Brightness  ・・・  -255～255の範囲のブライトネス補正値
         '---------------------------------------
         Dim brightnessCorrection1 = New AForge.Imaging.Filters.BrightnessCorrection(infoMakeAvi.Filter.Brightness)
         img = brightnessCorrection1.Apply(img) 'フィルタ前の画像
+        prevStage.Dispose()
+        prevStage = img
         '------------------------------------------------------------------------
         '彩度補正
         'SaturationCorrection (Single)
@@ -424,6 +447,7 @@ Partial Public Class Form1
         Dim SaturationCorrection As New AForge.Imaging.Filters.SaturationCorrection(infoMakeAvi.Filter.sc)
         '最終画像反映
         img = SaturationCorrection.Apply(img) 'フィルタ前の画像
+        prevStage.Dispose()
 
         Return img
     End Function

@@ -212,7 +212,7 @@ Partial Public Class Form1
             Form3.Close()
         End If
         lblTrimingMonitor_Mes.Text = ""
-        If CInt(clbxDeviceList.CheckedItems.Count()) = 0 Then
+        If CInt(clbxDeviceList.CheckedItems.Count()) = 0 And 0 < clbxDeviceList.Items.Count Then
             clbxDeviceList.SetItemChecked(0I, True)
         End If
         dispPnlNo = 10
@@ -423,10 +423,12 @@ Partial Public Class Form1
                 tsddbSystemSetting.Enabled = True
             End If
         End If
-        ' Reached from both branches, so each click flips between setting mode and normal mode;
-        ' only the early exit when there is no video device leaves the mode unchanged.
-        flgMonitorTriming_Enable = Not flgMonitorTriming_Enable
-        flgMonitorWrite_Triming = flgMonitorTriming_Enable
+        ' A save, or a start with a captured frame, flips between setting mode and normal mode;
+        ' a stopped camera or no video device leaves the mode unchanged.
+        If flgSetEnd Then
+            flgMonitorTriming_Enable = Not flgMonitorTriming_Enable
+            flgMonitorWrite_Triming = flgMonitorTriming_Enable
+        End If
     End Sub
 
     Private Sub rbtnMultiDisp_Ch1_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnMultiDisp_Ch1.CheckedChanged

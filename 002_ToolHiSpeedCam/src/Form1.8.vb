@@ -128,10 +128,9 @@ Partial Public Class Form1
 				Dim ic As Int16
 				For ic = 0 To 8
 
-					' infoWebCamList(ic) is the index into videoDevices for slot ic. All nine
-					' devices are built whether checked or not, so an index outside the device
-					' list throws and the Catch below shows 録画エラー.
-					videoSource(ic) = New VideoCaptureDevice(videoDevices(infoWebCamList(ic)).MonikerString)
+					' infoWebCamList(ic) is the index into videoDevices for slot ic. Only checked
+					' slots are built, as only they are started and saved below.
+					If cbxSaveImg(ic).Checked Then videoSource(ic) = New VideoCaptureDevice(videoDevices(infoWebCamList(ic)).MonikerString)
 
 				Next
 
@@ -268,6 +267,21 @@ Partial Public Class Form1
 	''' </summary>
 	Sub SaveAvi_live_Start(ByRef videoSource As VideoCaptureDevice, camNo As Int16)
 		Try
+			''1　フレームサイズを変える
+			Dim capabilityList() As VideoCapabilities = videoSource.VideoCapabilities
+			For x As Integer = 0 To capabilityList.Length - 1
+				' The first capability whose FrameSize matches the selected common resolution is
+				' used. The size is set before the player starts the source below, because a
+				' running device keeps the size it started with. The list holds only sizes that
+				' every camera found at start reports; for a camera with no match VideoResolution
+				' stays unset, reading its frame size below throws and the message is shown. With
+				' no selection the index is -1, which also throws.
+				If (capabilityList(x).FrameSize = infoResolution_Common(lbxResolutionAVI.SelectedIndex)) Then
+					videoSource.VideoResolution = capabilityList(x)
+					Exit For
+				End If
+			Next
+
 			Select Case camNo
 				Case 0
 					''.1	イベント合致
@@ -315,18 +329,6 @@ Partial Public Class Form1
 					Form2.VideoSourcePlayer9.VideoSource = videoSource
 					Form2.VideoSourcePlayer9.Start()
 			End Select
-
-			''1　フレームサイズを変える
-			Dim capabilityList() As VideoCapabilities = videoSource.VideoCapabilities
-			For x As Integer = 0 To capabilityList.Length - 1
-				' The first capability whose FrameSize matches the selected common resolution is
-				' used. If none matches, the device keeps its current resolution. With no
-				' selection the index is -1, which throws and the message is shown.
-				If (capabilityList(x).FrameSize = infoResolution_Common(lbxResolutionAVI.SelectedIndex)) Then
-					videoSource.VideoResolution = capabilityList(x)
-					Exit For
-				End If
-			Next
 
 			'ビデオファイル書き込み
 			'------------------------------------------------------------------------------------
@@ -407,11 +409,14 @@ Partial Public Class Form1
 	''-2 WebCamサブルーチン
 	Private Sub Video_NewFrame1(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		' Runs on the capture thread. Any error is dropped so capture continues. The frame is
-		' cloned because the writer must not hold the source's own bitmap. Video_NewFrame2 to 9 do
+		' cloned because the writer must not hold the source's own bitmap, and the copy is
+		' released once written. Video_NewFrame2 to 9 do
 		' the same for writer slots 1 to 8.
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(0).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(0).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -420,7 +425,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame2(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(1).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(1).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -429,7 +436,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame3(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(2).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(2).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -439,7 +448,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame4(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(3).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(3).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -449,7 +460,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame5(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(4).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(4).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -459,7 +472,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame6(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(5).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(5).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -469,7 +484,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame7(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(6).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(6).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -480,7 +497,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame8(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(7).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(7).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 
@@ -490,7 +509,9 @@ Partial Public Class Form1
 	Private Sub Video_NewFrame9(ByVal sender As Object, ByVal frameArgs As NewFrameEventArgs)
 		Try
 			''.2 Webカムからの静止画を保存
-			_AVwriter(8).AddFrame(CType(frameArgs.Frame.Clone(), Bitmap))
+			Using frame As Bitmap = CType(frameArgs.Frame.Clone(), Bitmap)
+				_AVwriter(8).AddFrame(frame)
+			End Using
 
 		Catch ex As Exception
 

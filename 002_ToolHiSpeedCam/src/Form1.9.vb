@@ -346,7 +346,10 @@ Partial Public Class Form1
 
         ' Image.FromFile keeps the file open until the image is disposed.
         img = Image.FromFile(infoMakeAvi.Files(nudFileNo_Filter_.Value - 1))
+        Dim imgLoaded As Image = img
         img = exeFilter_Gray(img)
+        ' The loaded file is released once the filter has made a new image from it.
+        If imgLoaded IsNot img Then imgLoaded.Dispose()
         Form3.pbxImgTriming.Image = img
 
     End Sub

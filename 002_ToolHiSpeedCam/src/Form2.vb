@@ -648,6 +648,7 @@ Public Class Form2
 
                     Dim g As Graphics
                     g = Nothing
+                    Dim drawnImg As Image = If(findPbx = 0, Me.pbxImgTriming1.Image, If(findPbx = 1, Me.pbxImgTriming2.Image, Me.pbxImgTriming3.Image))
                     If findPbx = 0 Then
                         ' Each move redraws on a fresh copy of the original image, so only the
                         ' latest rectangle stays visible.
@@ -660,6 +661,8 @@ Public Class Form2
                         Me.pbxImgTriming3.Image = .infoMultiDisp_Tmp(findPbx).infoTriming.ImgFilter_Original.Clone
                         g = Graphics.FromImage(Me.pbxImgTriming3.Image)
                     End If
+                    ' The copy drawn on the previous move is released; the original is kept.
+                    If drawnImg IsNot .infoMultiDisp_Tmp(findPbx).infoTriming.ImgFilter_Original Then drawnImg?.Dispose()
 
                     Dim pen_Solid As New Pen(Color.Red, 1)
                     Dim X, Y, Width, Height As Short
@@ -818,8 +821,14 @@ Public Class Form2
                 Dim rect As Rectangle
                 rect = New Rectangle(.X, .Y, .Width, .Height)
                 bmp2 = bmp.Clone(rect, bmp.PixelFormat)
-                pbxImgTriming1.Image = bmp2
-                bmp.Dispose()
+                ' The crop goes to the slot in setting mode; the original stays for later drags.
+                If chNo = 0 Then
+                    pbxImgTriming1.Image = bmp2
+                ElseIf chNo = 1 Then
+                    pbxImgTriming2.Image = bmp2
+                ElseIf chNo = 2 Then
+                    pbxImgTriming3.Image = bmp2
+                End If
 
             End With
 
@@ -1052,15 +1061,19 @@ Public Class Form2
                             Try
                                 ' The rectangle is in source-frame pixels, as computed by
                                 ' calcOriginalPos. Bitmap.Clone throws when the rectangle falls
-                                ' outside the frame, and the Catch then leaves the previous crop
-                                ' on screen.
+                                ' outside the frame, and the Catch then releases the grabbed
+                                ' frame and leaves the previous crop on screen.
                                 rect = New Rectangle(.X, .Y, .Width, .Height)
                                 bmpNew = bmpOrg.Clone(rect, bmpOrg.PixelFormat)
+                                Dim shownCrop As Image = pbxImgTriming1.Image
                                 pbxImgTriming1.Image = bmpNew
+                                ' The crop shown before is released; the still frames kept for setting
+                                ' the area are not.
+                                If shownCrop IsNot .ImgFilter_Original And shownCrop IsNot Form1.infoMultiDisp_Tmp(0).infoTriming.ImgFilter_Original Then shownCrop?.Dispose()
                                 bmpOrg.Dispose()
 
                             Catch ex As Exception
-
+                                bmpOrg?.Dispose()
                             End Try
                         End If
                     End With
@@ -1096,10 +1109,13 @@ Public Class Form2
                             Try
                                 rect = New Rectangle(.X, .Y, .Width, .Height)
                                 bmpNew = bmpOrg.Clone(rect, bmpOrg.PixelFormat)
+                                Dim shownCrop As Image = pbxImgTriming2.Image
                                 pbxImgTriming2.Image = bmpNew
+                                If shownCrop IsNot .ImgFilter_Original And shownCrop IsNot Form1.infoMultiDisp_Tmp(1).infoTriming.ImgFilter_Original Then shownCrop?.Dispose()
                                 bmpOrg.Dispose()
 
                             Catch ex As Exception
+                                bmpOrg?.Dispose()
                             End Try
                         End If
                     End With
@@ -1134,10 +1150,13 @@ Public Class Form2
 
                                 rect = New Rectangle(.X, .Y, .Width, .Height)
                                 bmpNew = bmpOrg.Clone(rect, bmpOrg.PixelFormat)
+                                Dim shownCrop As Image = pbxImgTriming3.Image
                                 pbxImgTriming3.Image = bmpNew
+                                If shownCrop IsNot .ImgFilter_Original And shownCrop IsNot Form1.infoMultiDisp_Tmp(2).infoTriming.ImgFilter_Original Then shownCrop?.Dispose()
                                 bmpOrg.Dispose()
 
                             Catch ex As Exception
+                                bmpOrg?.Dispose()
                             End Try
                         End If
                     End With

@@ -75,8 +75,10 @@ Public Class Form3
                 ' The camera number is 1-based and the array is 0-based.
                 .trimingFilter_cam(Form1.nudCamFolderNo.Value - 1).posMouseUp = Me.PointToClient(pos)
                 ' Drawing on a fresh copy each move keeps the original unmarked and shows only the
-                ' current rectangle.
+                ' current rectangle. The copy drawn on the previous move is released.
+                Dim drawnImg As Image = pbxImgTriming.Image
                 pbxImgTriming.Image = .trimingFilter_cam(Form1.nudCamFolderNo.Value - 1).ImgFilter_Original.Clone
+                If drawnImg IsNot .trimingFilter_cam(Form1.nudCamFolderNo.Value - 1).ImgFilter_Original Then drawnImg?.Dispose()
 
                 g = Graphics.FromImage(pbxImgTriming.Image)
                 p = New Pen(Color.Red, 1)
@@ -178,7 +180,9 @@ Public Class Form3
                 ' 画像のトリミング部分を抜き出す (dstも内部で作成される)
                 Dim dst As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
 
+                Dim drawnImg As Image = pbxImgTriming.Image
                 pbxImgTriming.Image = dst
+                If drawnImg IsNot bmp Then drawnImg?.Dispose()
                 ' This disposes the stored original, so it must be reloaded before another drag or
                 ' crop.
                 bmp.Dispose()
