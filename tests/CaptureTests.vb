@@ -138,7 +138,7 @@ Public Class CaptureTests
                     Click(app.F2, "VideoSourcePlayer2_Click")
                     Assert.NotEqual(app.F2.Size, app.F2.VideoSourcePlayer2.Size)
                     Click(app.F2, "VideoSourcePlayer1_Click")
-                    CallPrivate(app.F2, "TextBox1_KeyDown", Nothing, New KeyEventArgs(Keys.Escape))
+                    CallPrivate(app.F2, "Form2_KeyDown", Nothing, New KeyEventArgs(Keys.Escape))
                     Assert.NotEqual(app.F2.Size, app.F2.VideoSourcePlayer1.Size)
                 End Sub)
         End Using
@@ -149,7 +149,7 @@ Public Class CaptureTests
         Using app = Started(2)
             Run(Sub()
                     Click(app.F, "tsmGatImg_Click")
-                    Click(app.F, "Button2_Click")
+                    Click(app.F, "btnSaveImg_Click")
                     Assert.Equal("ライブが開始されていません。", app.F.lblMes_GatImg.Text)
                 End Sub)
             app.ChooseCamera(1, 0)
@@ -159,7 +159,7 @@ Public Class CaptureTests
                     app.F.rbtnSaveFileType_PNG.Checked = True
                     app.F.numSaveImgFileNum.Value = 5
                 End Sub)
-            app.WhileLive(Sub() Click(app.F, "Button2_Click"), Function() Not app.F.InfoSaveFile.start)
+            app.WhileLive(Sub() Click(app.F, "btnSaveImg_Click"), Function() Not app.F.InfoSaveFile.start)
             Run(Sub()
                     Assert.Equal("撮影枚数： 5", app.F.lblMes_GatImg.Text)
                     Assert.True(Disposed(CType(Field(app.F, "bmp"), Bitmap())(0)))

@@ -39,7 +39,7 @@ Public Class MovieSettingsTests
                     app.F.flgWrite_Triming = False
                     Assert.True(Disposed(drawn))
                     Assert.False(Disposed(area.ImgFilter_Original))
-                    Click(app.F, "Button2_Click_1")
+                    Click(app.F, "Button2_Click")
                     Assert.Equal(New Size(area.Width, area.Height), Shown(app).Size)
                 End Sub)
         End Using
@@ -62,7 +62,7 @@ Public Class MovieSettingsTests
                     Assert.Equal(150, Shown(app).GetPixel(10, 10).R)
                     app.F.nudFileNo_FilterColor.Value = 3
                     Assert.Equal("画像がありません。", app.F.lblMes_FilterColor.Text)
-                    Click(app.F, "filter_Click")
+                    Click(app.F, "btnFilterParaReset_Click")
                     Assert.Equal({150, 0, 0, 0}, {app.F.tbarFilterGamma.Value, app.F.tbarBrightness.Value, app.F.tbarFilterContrast.Value, app.F.tbarFilter_sc.Value})
                 End Sub)
         End Using

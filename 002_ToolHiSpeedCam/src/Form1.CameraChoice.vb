@@ -4,7 +4,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 #Region "レイアウト選択"
-    Private Sub RadioButton3_CheckedChanged_1(sender As Object, e As EventArgs) Handles rbtn_2x2.CheckedChanged
+    Private Sub rbtn_2x2_CheckedChanged(sender As Object, e As EventArgs) Handles rbtn_2x2.CheckedChanged
         ' CheckedChanged also fires for the button being unchecked, so the layout is applied only
         ' for the newly checked one. rbtn_2x2 uses 2, rbtn_3x2 uses 3 and rbtn_3x3 uses 4.
         If rbtn_2x2.Checked Then
@@ -18,7 +18,7 @@ Partial Public Class Form1
             lblMes.Text = "カメラを選択してください。"
         End If
     End Sub
-    Private Sub RadioButton4_CheckedChanged_1(sender As Object, e As EventArgs) Handles rbtn_3x2.CheckedChanged
+    Private Sub rbtn_3x2_CheckedChanged(sender As Object, e As EventArgs) Handles rbtn_3x2.CheckedChanged
         If rbtn_3x2.Checked Then
             'VideoSourcePlayerセット
             Form2.VideoSourcePlayerLayoutNo = 3
@@ -29,7 +29,7 @@ Partial Public Class Form1
             lblMes.Text = "カメラを選択してください。"
         End If
     End Sub
-    Private Sub RadioButton5_CheckedChanged_1(sender As Object, e As EventArgs) Handles rbtn_3x3.CheckedChanged
+    Private Sub rbtn_3x3_CheckedChanged(sender As Object, e As EventArgs) Handles rbtn_3x3.CheckedChanged
         If rbtn_3x3.Checked Then
             'VideoSourcePlayerセット
             Form2.VideoSourcePlayerLayoutNo = 4
@@ -480,7 +480,7 @@ Partial Public Class Form1
 
 #Region "画像保存"
     '画像保存ボタンクリックイベント
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnSaveImg.Click
+    Private Sub btnSaveImg_Click(sender As Object, e As EventArgs) Handles btnSaveImg.Click
         Dim i_cam As Short              'カメラ番号
 
         If InfoSaveFile.start Then          '画像保存中の場合

@@ -553,7 +553,7 @@ Partial Public Class Form1
     ''' CheckedChanged also fires on the button being unchecked; the Checked test makes only the
     ''' newly selected layout act. Form2 and this form are given the same layout number.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged_1(sender As Object, e As EventArgs) Handles rbtn_1x1.CheckedChanged
+    Private Sub rbtn_1x1_CheckedChanged(sender As Object, e As EventArgs) Handles rbtn_1x1.CheckedChanged
         If rbtn_1x1.Checked = True Then
             Form2.VideoSourcePlayerLayoutNo = 0
             Form2.Show()
@@ -563,7 +563,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged_1(sender As Object, e As EventArgs) Handles rbtn_2x1.CheckedChanged
+    Private Sub rbtn_2x1_CheckedChanged(sender As Object, e As EventArgs) Handles rbtn_2x1.CheckedChanged
         If rbtn_2x1.Checked = True Then
             Form2.VideoSourcePlayerLayoutNo = 1
             Form2.Show()

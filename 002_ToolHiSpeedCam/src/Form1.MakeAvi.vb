@@ -747,7 +747,7 @@ Partial Public Class Form1
         setImg_Filter()
         infoMakeAvi.Filter.Brightness_Busy = False
     End Sub
-    Private Sub tbarFilter_sc_ValueChangedl(sender As Object, e As EventArgs) Handles tbarFilter_sc.ValueChanged
+    Private Sub tbarFilter_sc_ValueChanged(sender As Object, e As EventArgs) Handles tbarFilter_sc.ValueChanged
         If infoMakeAvi.Filter.FilterSc_Busy = True Then
             Exit Sub
         End If

@@ -21,7 +21,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' The folder number control is 1-based; trimingFilter_cam is indexed from 0.
         Dim camNo As Integer = CInt(nudCamFolderNo.Value - 1)
         ' No area has been drawn when the mouse-up and mouse-down points match with X at 0, so
@@ -35,7 +35,7 @@ Partial Public Class Form1
 
     '■関数宣言
 
-    Private Sub filter_Click(sender As Object, e As EventArgs) Handles btnFilterParaReset.Click
+    Private Sub btnFilterParaReset_Click(sender As Object, e As EventArgs) Handles btnFilterParaReset.Click
         ' TrackBar.Value throws if a default lies outside the bar's Minimum and Maximum.
         tbarFilterGamma.Value = CInt(DefaultVal_TbarFilter.Gamma)
         tbarBrightness.Value = CInt(DefaultVal_TbarFilter.Brightness)
@@ -43,7 +43,7 @@ Partial Public Class Form1
         tbarFilter_sc.Value = CInt(DefaultVal_TbarFilter.FilterSc)
     End Sub
 
-    Private Sub nudFileNo_Triming_ValueChanged(sender As Object, e As EventArgs) Handles nudFileNo_FilterColor.ValueChanged
+    Private Sub nudFileNo_FilterColor_ValueChanged(sender As Object, e As EventArgs) Handles nudFileNo_FilterColor.ValueChanged
         Call setFile_FilterColor()
     End Sub
 
@@ -474,11 +474,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub nudCamNoMulitiDisp_ch1_ValueChanged(sender As Object, e As EventArgs) Handles nudCamNoMulitiDisp.ValueChanged
+    Private Sub nudCamNoMulitiDisp_ValueChanged(sender As Object, e As EventArgs) Handles nudCamNoMulitiDisp.ValueChanged
         Call setInfoMultidisp()
     End Sub
 
-    Private Sub nudMulitiDisp_ch1_ValueChanged(sender As Object, e As EventArgs) Handles nudMulitiDisp.ValueChanged
+    Private Sub nudMulitiDisp_ValueChanged(sender As Object, e As EventArgs) Handles nudMulitiDisp.ValueChanged
         Call setInfoMultidisp()
     End Sub
 
@@ -486,7 +486,7 @@ Partial Public Class Form1
     ''' setInfoMultidisp runs first, so the working entry already holds enable = False before the
     ''' current frame is grabbed.
     ''' </summary>
-    Private Sub cbxTriming_Monitor_ch1_CheckedChanged(sender As Object, e As EventArgs) Handles cbxTriming_Monitor.CheckedChanged
+    Private Sub cbxTriming_Monitor_CheckedChanged(sender As Object, e As EventArgs) Handles cbxTriming_Monitor.CheckedChanged
         ' Unchecking shows the live frame of the chosen camera in that channel's picture box, with
         ' no area applied.
         Dim monNo As Int16 = setInfoMultidisp()

@@ -481,7 +481,7 @@ Public Class Form2
     ''' <summary>
     ''' Escape returns to the grid, except while the trimming monitor is active.
     ''' </summary>
-    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown, VideoSourcePlayer1.KeyDown, VideoSourcePlayer2.KeyDown, VideoSourcePlayer3.KeyDown, VideoSourcePlayer4.KeyDown, VideoSourcePlayer5.KeyDown, VideoSourcePlayer6.KeyDown, VideoSourcePlayer7.KeyDown, VideoSourcePlayer8.KeyDown, VideoSourcePlayer9.KeyDown
+    Private Sub Form2_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown, VideoSourcePlayer1.KeyDown, VideoSourcePlayer2.KeyDown, VideoSourcePlayer3.KeyDown, VideoSourcePlayer4.KeyDown, VideoSourcePlayer5.KeyDown, VideoSourcePlayer6.KeyDown, VideoSourcePlayer7.KeyDown, VideoSourcePlayer8.KeyDown, VideoSourcePlayer9.KeyDown
         If Form1.flgMonitorTriming_Enable = False Then
             If e.KeyData = Keys.Escape Then
                 Call setLayout()
