@@ -12,8 +12,8 @@ Partial Public Class Form1
             Form2.VideoSourcePlayerLayoutNo = 2
             ' VideoSourcePlayerLayoutNo is set before Form2 is shown and laid out.
             Form2.Show()
-            Form2.setLayouot(2)     'レイアウトセット
-            setLayouot(2)           'レイアウト選択に用いる画像をセット
+            Form2.setLayout(2)     'レイアウトセット
+            setLayout(2)           'レイアウト選択に用いる画像をセット
 
             lblMes.Text = "カメラを選択してください。"
         End If
@@ -23,8 +23,8 @@ Partial Public Class Form1
             'VideoSourcePlayerセット
             Form2.VideoSourcePlayerLayoutNo = 3
             Form2.Show()
-            Form2.setLayouot(3)
-            setLayouot(3)           'レイアウト選択に用いる画像をセット
+            Form2.setLayout(3)
+            setLayout(3)           'レイアウト選択に用いる画像をセット
 
             lblMes.Text = "カメラを選択してください。"
         End If
@@ -34,8 +34,8 @@ Partial Public Class Form1
             'VideoSourcePlayerセット
             Form2.VideoSourcePlayerLayoutNo = 4
             Form2.Show()
-            Form2.setLayouot(4)
-            setLayouot(4)           'レイアウト選択に用いる画像をセット
+            Form2.setLayout(4)
+            setLayout(4)           'レイアウト選択に用いる画像をセット
 
             lblMes.Text = "カメラを選択してください。"
         End If

@@ -364,7 +364,7 @@ Partial Public Class Form1
     ''' chosen layout does not use stay parked past the form's right edge. Any other layoutNo leaves
     ''' CamLayout_Size at 0 x 0, so every tile gets zero size.
     ''' </summary>
-    Public Sub setLayouot(ByVal layoutNo As Int16)
+    Public Sub setLayout(ByVal layoutNo As Int16)
         Dim pos(7) As Point
         Dim CamLayout_Size As Size
         Dim CamLayout_Pos As New Point
@@ -557,8 +557,8 @@ Partial Public Class Form1
         If rbtn_1x1.Checked = True Then
             Form2.VideoSourcePlayerLayoutNo = 0
             Form2.Show()
-            Form2.setLayouot(0)
-            Me.setLayouot(0)
+            Form2.setLayout(0)
+            Me.setLayout(0)
             lblMes.Text = "カメラを選択してください。"
         End If
     End Sub
@@ -567,8 +567,8 @@ Partial Public Class Form1
         If rbtn_2x1.Checked = True Then
             Form2.VideoSourcePlayerLayoutNo = 1
             Form2.Show()
-            Form2.setLayouot(1)
-            Me.setLayouot(1)
+            Form2.setLayout(1)
+            Me.setLayout(1)
             lblMes.Text = "カメラを選択してください。"
 
         End If

@@ -185,13 +185,13 @@ Partial Public Class Form1
                 End If
             End If
 
-            Call setLayouot(No)
+            Call setLayout(No)
 
             ' The button caption records the live state. The Form2 layout is changed only while
             ' live is stopped. While live runs, the camera, save and layout controls stay locked.
             If btmCamLive.Text = "ライブ開始" Then
                 Form2.VideoSourcePlayerLayoutNo = No
-                Form2.setLayouot(No)
+                Form2.setLayout(No)
                 lblMes.Text = "カメラを選択してください。"
                 lblGatAvi_Mes.Text = ""
             ElseIf btmCamLive.Text = "ライブ停止" Then
@@ -282,7 +282,7 @@ Partial Public Class Form1
                 No = 4I
             End If
             Form2.VideoSourcePlayerLayoutNo = No
-            Form2.setLayouot(No)
+            Form2.setLayout(No)
 
             flgSetEnd = True
             btnTriming_Monitor.Text = "設定開始"
@@ -375,7 +375,7 @@ Partial Public Class Form1
                 End If
                 ' Layout 10 is the one used while a trimming area is set; the grid layouts use 0
                 ' to 4.
-                Form2.setLayouot(10I)
+                Form2.setLayout(10I)
                 ' DoEvents lets the captured frame and the new layout paint before the players are
                 ' stopped.
                 Application.DoEvents()

@@ -182,17 +182,17 @@ Partial Public Class Form1
                 .btmCamLive.Text = "ライブ停止"
                 .lblMes.Text = ""
                 ' The radio buttons map to layout index 0 to 4 in grid order 1x1, 2x1, 2x2, 3x2,
-                ' 3x3. If none is checked, setLayouot is not called and the previous layout stays.
+                ' 3x3. If none is checked, setLayout is not called and the previous layout stays.
                 If .rbtn_1x1.Checked Then
-                    Form2.setLayouot(0)     'Form2_ライブ制御
+                    Form2.setLayout(0)     'Form2_ライブ制御
                 ElseIf .rbtn_2x1.Checked Then
-                    Form2.setLayouot(1)     'Form2_ライブ制御
+                    Form2.setLayout(1)     'Form2_ライブ制御
                 ElseIf .rbtn_2x2.Checked Then
-                    Form2.setLayouot(2)     'Form2_ライブ制御
+                    Form2.setLayout(2)     'Form2_ライブ制御
                 ElseIf .rbtn_3x2.Checked Then
-                    Form2.setLayouot(3)     'Form2_ライブ制御
+                    Form2.setLayout(3)     'Form2_ライブ制御
                 ElseIf .rbtn_3x3.Checked Then
-                    Form2.setLayouot(4)     'Form2_ライブ制御
+                    Form2.setLayout(4)     'Form2_ライブ制御
                 End If
 
                 Form2.exeCamMain_Start()        'UI制御

@@ -322,7 +322,7 @@ Partial Public Class Form1
             no = 4
         End If
         Form2.VideoSourcePlayerLayoutNo = no
-        Form2.setLayouot(no)
+        Form2.setLayout(no)
         lblTrimingMonitor_Mes.Text = "部分表示の設定を解除しました。"
 
     End Sub

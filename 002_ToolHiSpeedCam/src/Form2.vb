@@ -114,7 +114,7 @@ Public Class Form2
     ''' Every control is first parked at posDispOff to the right of the form. Then only the players
     ''' the layout uses are placed, so unused players stay out of view.
     ''' </summary>
-    Public Sub setLayouot(layoutNo As Short)
+    Public Sub setLayout(layoutNo As Short)
 
         Call getInfoMultiDisp()
 
@@ -506,7 +506,7 @@ Public Class Form2
         End If
 
         layoutNo = VideoSourcePlayerLayoutNo
-        Call setLayouot(layoutNo)
+        Call setLayout(layoutNo)
 
     End Sub
 
@@ -614,9 +614,9 @@ Public Class Form2
             fm.Height)
 
         If Form1.flgMonitorTriming_Enable Then
-            setLayouot(10)
+            setLayout(10)
         Else
-            setLayouot(VideoSourcePlayerLayoutNo)
+            setLayout(VideoSourcePlayerLayoutNo)
         End If
 
     End Sub
