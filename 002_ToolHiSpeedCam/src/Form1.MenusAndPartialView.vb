@@ -26,7 +26,7 @@ Partial Public Class Form1
         Dim camNo As Integer = CInt(nudCamFolderNo.Value - 1)
         ' No area has been drawn when the mouse-up and mouse-down points match with X at 0, so
         ' nothing happens; any other pair closes trimming mode and redraws in Form3.
-        If trimingFilter_cam(camNo).posMouseUp.X = trimingFilter_cam(camNo).posMouseDown.X And trimingFilter_cam(camNo).posMouseUp.Y = trimingFilter_cam(camNo).posMouseDown.Y And trimingFilter_cam(camNo).posMouseUp.X = 0I Then
+        If trimingFilter_cam(camNo).posMouseUp.X = trimingFilter_cam(camNo).posMouseDown.X And trimingFilter_cam(camNo).posMouseUp.Y = trimingFilter_cam(camNo).posMouseDown.Y And trimingFilter_cam(camNo).posMouseUp.X = 0 Then
         Else
             flgTriming_Enable = False
             Form3.dispImg_Trimng()
@@ -37,10 +37,10 @@ Partial Public Class Form1
 
     Private Sub btnFilterParaReset_Click(sender As Object, e As EventArgs) Handles btnFilterParaReset.Click
         ' TrackBar.Value throws if a default lies outside the bar's Minimum and Maximum.
-        tbarFilterGamma.Value = CInt(DefaultVal_TbarFilter.Gamma)
-        tbarBrightness.Value = CInt(DefaultVal_TbarFilter.Brightness)
-        tbarFilterContrast.Value = CInt(DefaultVal_TbarFilter.Contrast)
-        tbarFilter_sc.Value = CInt(DefaultVal_TbarFilter.FilterSc)
+        tbarFilterGamma.Value = DefaultVal_TbarFilter.Gamma
+        tbarBrightness.Value = DefaultVal_TbarFilter.Brightness
+        tbarFilterContrast.Value = DefaultVal_TbarFilter.Contrast
+        tbarFilter_sc.Value = DefaultVal_TbarFilter.FilterSc
     End Sub
 
     Private Sub nudFileNo_FilterColor_ValueChanged(sender As Object, e As EventArgs) Handles nudFileNo_FilterColor.ValueChanged
@@ -49,7 +49,7 @@ Partial Public Class Form1
 
     Private Sub setFile_FilterColor()
         Dim tImg As Image = Nothing
-        filterControl.changeNo = 0I
+        filterControl.changeNo = 0
         ' Returns False when there is no image for the file number; tImg is used only when it
         ' returns True.
         Dim flgExist As Boolean = exeFilterFast_Col(CType(nudFileNo_FilterColor.Value, Short), tImg)
@@ -69,7 +69,7 @@ Partial Public Class Form1
         ' carries over.
         Call flgTrimingReset()
         lblMes_triming.Text = ""
-        dispPnlNo = 2
+        dispPnlNo = _loadOrSave.frmKind_trimingImg
         Call setDispPnl(dispPnlNo)
         If Form2.Visible = True Then
             Form2.Close()
@@ -86,7 +86,7 @@ Partial Public Class Form1
         ' left.
         flgTriming_Enable = False
         lblMes_FilterColor.Text = ""
-        dispPnlNo = 3
+        dispPnlNo = _loadOrSave.frmKind_Color
         Call setDispPnl(dispPnlNo)
         If Form2.Visible = True Then
             Form2.Close()
@@ -99,7 +99,7 @@ Partial Public Class Form1
         dispImg_Triming()
         flgTriming_Enable = False
         lblMes_FilterGray.Text = ""
-        dispPnlNo = 4
+        dispPnlNo = _loadOrSave.frmKind_Gray
         Call setDispPnl(dispPnlNo)
         If Form2.Visible = True Then
             Form2.Close()
@@ -133,8 +133,8 @@ Partial Public Class Form1
             Call flgTrimingReset()
             ' At least one device must be checked. On an empty list, SetItemChecked(0) throws and
             ' the empty Catch ends the handler.
-            If CInt(clbxDeviceList.CheckedItems.Count()) = 0 Then
-                clbxDeviceList.SetItemChecked(0I, True)
+            If clbxDeviceList.CheckedItems.Count = 0 Then
+                clbxDeviceList.SetItemChecked(0, True)
             End If
             If Form3.Visible = True Then
                 Form3.Close()
@@ -154,34 +154,34 @@ Partial Public Class Form1
             ' gives 2x1, 3-4 give 2x2, 5-6 give 3x2 and 7-9 give 3x3. Any other count leaves No at
             ' 0.
             If rbtn_1x1.Checked = False And rbtn_2x1.Checked = False And rbtn_2x2.Checked = False And rbtn_3x2.Checked = False And rbtn_3x3.Checked = False Then
-                Select Case CInt(clbxDeviceList.Items.Count())
-                    Case 1I
+                Select Case clbxDeviceList.Items.Count
+                    Case 1
                         rbtn_1x1.Checked = True
-                        No = 0I
-                    Case 2I
+                        No = 0
+                    Case 2
                         rbtn_2x1.Checked = True
-                        No = 1I
-                    Case 3I, 4I
+                        No = 1
+                    Case 3, 4
                         rbtn_2x2.Checked = True
-                        No = 2I
-                    Case 5I, 6I
+                        No = 2
+                    Case 5, 6
                         rbtn_3x2.Checked = True
-                        No = 3I
-                    Case 7I, 8I, 9I
+                        No = 3
+                    Case 7, 8, 9
                         rbtn_3x3.Checked = True
-                        No = 4I
+                        No = 4
                 End Select
             Else
                 If rbtn_1x1.Checked Then
-                    No = 0I
+                    No = 0
                 ElseIf rbtn_2x1.Checked Then
-                    No = 1I
+                    No = 1
                 ElseIf rbtn_2x2.Checked Then
-                    No = 2I
+                    No = 2
                 ElseIf rbtn_3x2.Checked Then
-                    No = 3I
+                    No = 3
                 ElseIf rbtn_3x3.Checked Then
-                    No = 4I
+                    No = 4
                 End If
             End If
 
@@ -212,8 +212,8 @@ Partial Public Class Form1
             Form3.Close()
         End If
         lblTrimingMonitor_Mes.Text = ""
-        If CInt(clbxDeviceList.CheckedItems.Count()) = 0 And 0 < clbxDeviceList.Items.Count Then
-            clbxDeviceList.SetItemChecked(0I, True)
+        If clbxDeviceList.CheckedItems.Count = 0 And 0 < clbxDeviceList.Items.Count Then
+            clbxDeviceList.SetItemChecked(0, True)
         End If
         dispPnlNo = 10
         Call setDispPnl(dispPnlNo)
@@ -227,21 +227,21 @@ Partial Public Class Form1
         ' Exactly one channel ends up with setting True, matching the checked radio button;
         ' Timer1_Tick shows the first such channel.
         If rbtnMultiDisp_Ch1.Checked Then
-            infoMultiDisp_Tmp(0I).setting = True
-            infoMultiDisp_Tmp(1I).setting = False
-            infoMultiDisp_Tmp(2I).setting = False
+            infoMultiDisp_Tmp(0).setting = True
+            infoMultiDisp_Tmp(1).setting = False
+            infoMultiDisp_Tmp(2).setting = False
         ElseIf rbtnMultiDisp_Ch2.Checked Then
-            infoMultiDisp_Tmp(0I).setting = False
-            infoMultiDisp_Tmp(1I).setting = True
-            infoMultiDisp_Tmp(2I).setting = False
+            infoMultiDisp_Tmp(0).setting = False
+            infoMultiDisp_Tmp(1).setting = True
+            infoMultiDisp_Tmp(2).setting = False
         ElseIf rbtnMultiDisp_Ch3.Checked Then
-            infoMultiDisp_Tmp(0I).setting = False
-            infoMultiDisp_Tmp(1I).setting = False
-            infoMultiDisp_Tmp(2I).setting = True
+            infoMultiDisp_Tmp(0).setting = False
+            infoMultiDisp_Tmp(1).setting = False
+            infoMultiDisp_Tmp(2).setting = True
         End If
-        infoMultiDisp(0I).setting = infoMultiDisp_Tmp(0I).setting
-        infoMultiDisp(1I).setting = infoMultiDisp_Tmp(1I).setting
-        infoMultiDisp(2I).setting = infoMultiDisp_Tmp(2I).setting
+        infoMultiDisp(0).setting = infoMultiDisp_Tmp(0).setting
+        infoMultiDisp(1).setting = infoMultiDisp_Tmp(1).setting
+        infoMultiDisp(2).setting = infoMultiDisp_Tmp(2).setting
 
         Dim flgSetEnd As Boolean = False
 
@@ -260,7 +260,7 @@ Partial Public Class Form1
             If infoMultiDisp_Tmp(monNo).enable Then
                 ' A channel stays enabled only if its area has positive width and height, so
                 ' saving a zero-size area switches that monitor off.
-                infoMultiDisp_Tmp(monNo).enable = If(infoMultiDisp_Tmp(monNo).infoTriming.Width > 0I And infoMultiDisp_Tmp(monNo).infoTriming.Height > 0I, True, False)
+                infoMultiDisp_Tmp(monNo).enable = If(infoMultiDisp_Tmp(monNo).infoTriming.Width > 0 And infoMultiDisp_Tmp(monNo).infoTriming.Height > 0, True, False)
                 infoMultiDisp_Tmp(monNo).setting = False
                 ' The working entry is written to infoMultiDisp only on save, so leaving setting
                 ' mode any other way keeps the last saved area.
@@ -271,15 +271,15 @@ Partial Public Class Form1
             ' If no layout button is checked, No stays 0 and Form2 returns to the 1x1 layout.
             Dim No As Int16
             If rbtn_1x1.Checked Then
-                No = 0I
+                No = 0
             ElseIf rbtn_2x1.Checked Then
-                No = 1I
+                No = 1
             ElseIf rbtn_2x2.Checked Then
-                No = 2I
+                No = 2
             ElseIf rbtn_3x2.Checked Then
-                No = 3I
+                No = 3
             ElseIf rbtn_3x3.Checked Then
-                No = 4I
+                No = 4
             End If
             Form2.VideoSourcePlayerLayoutNo = No
             Form2.setLayout(No)
@@ -288,15 +288,15 @@ Partial Public Class Form1
             btnTriming_Monitor.Text = "設定開始"
 
             ' Index 0 to 8 in infoCam corresponds to cameras 1 to 9.
-            cbxCam1_Enable.Enabled = infoCam(0I).flgEnable
-            cbxCam2_Enable.Enabled = infoCam(1I).flgEnable
-            cbxCam3_Enable.Enabled = infoCam(2I).flgEnable
-            cbxCam4_Enable.Enabled = infoCam(3I).flgEnable
-            cbxCam5_Enable.Enabled = infoCam(4I).flgEnable
-            cbxCam6_Enable.Enabled = infoCam(5I).flgEnable
-            cbxCam7_Enable.Enabled = infoCam(6I).flgEnable
-            cbxCam8_Enable.Enabled = infoCam(7I).flgEnable
-            cbxCam9_Enable.Enabled = infoCam(8I).flgEnable
+            cbxCam1_Enable.Enabled = infoCam(0).flgEnable
+            cbxCam2_Enable.Enabled = infoCam(1).flgEnable
+            cbxCam3_Enable.Enabled = infoCam(2).flgEnable
+            cbxCam4_Enable.Enabled = infoCam(3).flgEnable
+            cbxCam5_Enable.Enabled = infoCam(4).flgEnable
+            cbxCam6_Enable.Enabled = infoCam(5).flgEnable
+            cbxCam7_Enable.Enabled = infoCam(6).flgEnable
+            cbxCam8_Enable.Enabled = infoCam(7).flgEnable
+            cbxCam9_Enable.Enabled = infoCam(8).flgEnable
             Call Form2.VideoSourcePlayer_Start()          '動画スタート
         Else
             ' With no DirectShow video input device the handler exits before any control or the
@@ -318,32 +318,32 @@ Partial Public Class Form1
             ' camNo is 1-based and maps to VideoSourcePlayer1 to 9; any other value, or a stopped
             ' player, leaves flgSetEnd False and shows the "camera not running" message.
             Select Case infoMultiDisp_Tmp(monNo).camNo
-                Case 1I
+                Case 1
                     If Form2.VideoSourcePlayer1.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer1.GetCurrentVideoFrame()
                     End If
-                Case 2I
+                Case 2
                     If Form2.VideoSourcePlayer2.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer2.GetCurrentVideoFrame()
                     End If
-                Case 3I
+                Case 3
                     If Form2.VideoSourcePlayer3.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer3.GetCurrentVideoFrame()
                     End If
-                Case 4I
+                Case 4
                     If Form2.VideoSourcePlayer4.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer4.GetCurrentVideoFrame()
                     End If
-                Case 5I
+                Case 5
                     If Form2.VideoSourcePlayer5.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer5.GetCurrentVideoFrame()
                     End If
-                Case 6I
+                Case 6
                     If Form2.VideoSourcePlayer6.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer6.GetCurrentVideoFrame()
@@ -353,12 +353,12 @@ Partial Public Class Form1
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer7.GetCurrentVideoFrame()
                     End If
-                Case 8I
+                Case 8
                     If Form2.VideoSourcePlayer8.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer8.GetCurrentVideoFrame()
                     End If
-                Case 9I
+                Case 9
                     If Form2.VideoSourcePlayer9.IsRunning Then
                         flgSetEnd = True
                         infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original = Form2.VideoSourcePlayer9.GetCurrentVideoFrame()
@@ -366,16 +366,16 @@ Partial Public Class Form1
             End Select
 
             If flgSetEnd Then
-                If monNo = 0I Then
+                If monNo = 0 Then
                     Form2.pbxImgTriming1.Image = infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original
-                ElseIf monNo = 1I Then
+                ElseIf monNo = 1 Then
                     Form2.pbxImgTriming2.Image = infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original
-                ElseIf monNo = 2I Then
+                ElseIf monNo = 2 Then
                     Form2.pbxImgTriming3.Image = infoMultiDisp_Tmp(monNo).infoTriming.ImgFilter_Original
                 End If
                 ' Layout 10 is the one used while a trimming area is set; the grid layouts use 0
                 ' to 4.
-                Form2.setLayout(10I)
+                Form2.setLayout(10)
                 ' DoEvents lets the captured frame and the new layout paint before the players are
                 ' stopped.
                 Application.DoEvents()
@@ -383,14 +383,14 @@ Partial Public Class Form1
                 btnTriming_Monitor.Text = "設定保存"
 
                 ' Only indices 1 to 8 are cleared here; infoCam(0) keeps its flgStart value.
-                infoCam(1I).flgStart = False
-                infoCam(2I).flgStart = False
-                infoCam(3I).flgStart = False
-                infoCam(4I).flgStart = False
-                infoCam(5I).flgStart = False
-                infoCam(6I).flgStart = False
-                infoCam(7I).flgStart = False
-                infoCam(8I).flgStart = False
+                infoCam(1).flgStart = False
+                infoCam(2).flgStart = False
+                infoCam(3).flgStart = False
+                infoCam(4).flgStart = False
+                infoCam(5).flgStart = False
+                infoCam(6).flgStart = False
+                infoCam(7).flgStart = False
+                infoCam(8).flgStart = False
 
                 lblTrimingMonitor_Mes.Text = "Wait"
                 System.Windows.Forms.Application.DoEvents()
@@ -437,9 +437,9 @@ Partial Public Class Form1
                 ' Values come from the saved infoMultiDisp, not the working copy. Each assignment
                 ' raises ValueChanged, which rewrites this channel's working entry. A stored value
                 ' outside the control's range throws, and the catch clears the checkbox.
-                nudCamNoMulitiDisp.Value = CInt(infoMultiDisp(0I).camNo)
-                nudMulitiDisp.Value = CInt(infoMultiDisp(0I).dispNo)
-                cbxTriming_Monitor.Checked = infoMultiDisp(0I).enable
+                nudCamNoMulitiDisp.Value = infoMultiDisp(0).camNo
+                nudMulitiDisp.Value = infoMultiDisp(0).dispNo
+                cbxTriming_Monitor.Checked = infoMultiDisp(0).enable
             Catch ex As Exception
                 cbxTriming_Monitor.Checked = False
             End Try
@@ -451,9 +451,9 @@ Partial Public Class Form1
         If rbtnMultiDisp_Ch2.Checked Then
 
             Try
-                nudCamNoMulitiDisp.Value = CInt(infoMultiDisp(1I).camNo)
-                nudMulitiDisp.Value = CInt(infoMultiDisp(1I).dispNo)
-                cbxTriming_Monitor.Checked = infoMultiDisp(1I).enable
+                nudCamNoMulitiDisp.Value = infoMultiDisp(1).camNo
+                nudMulitiDisp.Value = infoMultiDisp(1).dispNo
+                cbxTriming_Monitor.Checked = infoMultiDisp(1).enable
             Catch ex As Exception
                 cbxTriming_Monitor.Checked = False
             End Try
@@ -464,9 +464,9 @@ Partial Public Class Form1
     Private Sub rbtnMultiDisp_Ch3_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnMultiDisp_Ch3.CheckedChanged
         If rbtnMultiDisp_Ch3.Checked Then
             Try
-                nudCamNoMulitiDisp.Value = CInt(infoMultiDisp(2I).camNo)
-                nudMulitiDisp.Value = CInt(infoMultiDisp(2I).dispNo)
-                cbxTriming_Monitor.Checked = infoMultiDisp(2I).enable
+                nudCamNoMulitiDisp.Value = infoMultiDisp(2).camNo
+                nudMulitiDisp.Value = infoMultiDisp(2).dispNo
+                cbxTriming_Monitor.Checked = infoMultiDisp(2).enable
             Catch ex As Exception
                 cbxTriming_Monitor.Checked = False
             End Try
@@ -493,30 +493,30 @@ Partial Public Class Form1
         If cbxTriming_Monitor.Checked = False Then
             With infoMultiDisp_Tmp(monNo).infoTriming
                 Select Case infoMultiDisp_Tmp(monNo).camNo
-                    Case 1I
+                    Case 1
                         .ImgFilter_Original = Form2.VideoSourcePlayer1.GetCurrentVideoFrame()
-                    Case 2I
+                    Case 2
                         .ImgFilter_Original = Form2.VideoSourcePlayer2.GetCurrentVideoFrame()
-                    Case 3I
+                    Case 3
                         .ImgFilter_Original = Form2.VideoSourcePlayer3.GetCurrentVideoFrame()
-                    Case 4I
+                    Case 4
                         .ImgFilter_Original = Form2.VideoSourcePlayer4.GetCurrentVideoFrame()
-                    Case 5I
+                    Case 5
                         .ImgFilter_Original = Form2.VideoSourcePlayer5.GetCurrentVideoFrame()
-                    Case 6I
+                    Case 6
                         .ImgFilter_Original = Form2.VideoSourcePlayer6.GetCurrentVideoFrame()
                     Case 7
                         .ImgFilter_Original = Form2.VideoSourcePlayer7.GetCurrentVideoFrame()
-                    Case 8I
+                    Case 8
                         .ImgFilter_Original = Form2.VideoSourcePlayer8.GetCurrentVideoFrame()
-                    Case 9I
+                    Case 9
                         .ImgFilter_Original = Form2.VideoSourcePlayer9.GetCurrentVideoFrame()
                 End Select
-                If monNo = 0I Then
+                If monNo = 0 Then
                     Form2.pbxImgTriming1.Image = .ImgFilter_Original
-                ElseIf monNo = 1I Then
+                ElseIf monNo = 1 Then
                     Form2.pbxImgTriming2.Image = .ImgFilter_Original
-                ElseIf monNo = 2I Then
+                ElseIf monNo = 2 Then
                     Form2.pbxImgTriming3.Image = .ImgFilter_Original
                 End If
             End With
@@ -527,13 +527,13 @@ Partial Public Class Form1
 
     Public Function setInfoMultidisp() As Int16
         ' Channel 0 is used when no channel radio button is checked.
-        Dim monNo As Int16 = 0I
+        Dim monNo As Int16 = 0
         If rbtnMultiDisp_Ch1.Checked Then
-            monNo = 0I
+            monNo = 0
         ElseIf rbtnMultiDisp_Ch2.Checked Then
-            monNo = 1I
+            monNo = 1
         ElseIf rbtnMultiDisp_Ch3.Checked Then
-            monNo = 2I
+            monNo = 2
         End If
         infoMultiDisp_Tmp(monNo).camNo = CType(nudCamNoMulitiDisp.Value, Int16)
         infoMultiDisp_Tmp(monNo).dispNo = CType(nudMulitiDisp.Value, Short)
@@ -548,15 +548,15 @@ Partial Public Class Form1
     ''' numbers.
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If infoMultiDisp_Tmp(0I).setting Then
-            lblTrimingMonitor_pos.Text = CType(CInt(infoMultiDisp_Tmp(0I).infoTriming.X), String) + "," + CType(CInt(infoMultiDisp_Tmp(0I).infoTriming.Y), String)
-            lblTrimingMonitor_size.Text = CType(CInt(infoMultiDisp_Tmp(0I).infoTriming.Width), String) + "," + CType(CInt(infoMultiDisp_Tmp(0I).infoTriming.Height), String)
-        ElseIf infoMultiDisp_Tmp(1I).setting Then
-            lblTrimingMonitor_pos.Text = CType(CInt(infoMultiDisp_Tmp(1I).infoTriming.X), String) + "," + CType(CInt(infoMultiDisp_Tmp(1I).infoTriming.Y), String)
-            lblTrimingMonitor_size.Text = CType(CInt(infoMultiDisp_Tmp(1I).infoTriming.Width), String) + "," + CType(CInt(infoMultiDisp_Tmp(1I).infoTriming.Height), String)
-        ElseIf infoMultiDisp_Tmp(2I).setting Then
-            lblTrimingMonitor_pos.Text = CType(CInt(infoMultiDisp_Tmp(2I).infoTriming.X), String) + "," + CType(CInt(infoMultiDisp_Tmp(2I).infoTriming.Y), String)
-            lblTrimingMonitor_size.Text = CType(CInt(infoMultiDisp_Tmp(2I).infoTriming.Width), String) + "," + CType(CInt(infoMultiDisp_Tmp(2I).infoTriming.Height), String)
+        If infoMultiDisp_Tmp(0).setting Then
+            lblTrimingMonitor_pos.Text = CStr(infoMultiDisp_Tmp(0).infoTriming.X) + "," + CStr(infoMultiDisp_Tmp(0).infoTriming.Y)
+            lblTrimingMonitor_size.Text = CStr(infoMultiDisp_Tmp(0).infoTriming.Width) + "," + CStr(infoMultiDisp_Tmp(0).infoTriming.Height)
+        ElseIf infoMultiDisp_Tmp(1).setting Then
+            lblTrimingMonitor_pos.Text = CStr(infoMultiDisp_Tmp(1).infoTriming.X) + "," + CStr(infoMultiDisp_Tmp(1).infoTriming.Y)
+            lblTrimingMonitor_size.Text = CStr(infoMultiDisp_Tmp(1).infoTriming.Width) + "," + CStr(infoMultiDisp_Tmp(1).infoTriming.Height)
+        ElseIf infoMultiDisp_Tmp(2).setting Then
+            lblTrimingMonitor_pos.Text = CStr(infoMultiDisp_Tmp(2).infoTriming.X) + "," + CStr(infoMultiDisp_Tmp(2).infoTriming.Y)
+            lblTrimingMonitor_size.Text = CStr(infoMultiDisp_Tmp(2).infoTriming.Width) + "," + CStr(infoMultiDisp_Tmp(2).infoTriming.Height)
         End If
         System.Windows.Forms.Application.DoEvents()
     End Sub
