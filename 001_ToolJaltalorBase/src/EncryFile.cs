@@ -1,9 +1,6 @@
 using System;
-using System.ComponentModel.Design.Serialization;
-using System.Linq;
 using System.Text;
 using System.Security.Cryptography;
-using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 
 namespace ToolJaltalorBase

@@ -1,15 +1,6 @@
 Option Strict Off
-Imports System.Xml.Serialization
-Imports System.CodeDom
 
-Imports AForge.Video
 Imports AForge.Video.DirectShow
-Imports AForge.Video.VFW
-Imports System.Drawing.Imaging
-Imports System.Runtime.InteropServices
-Imports System.ComponentModel
-Imports AForge.Imaging.Filters
-Imports AForge.Imaging
 
 Partial Public Class Form1
     Inherits Form

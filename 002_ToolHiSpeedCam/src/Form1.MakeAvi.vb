@@ -1,5 +1,4 @@
 Imports AForge.Video.VFW
-Imports AForge.Imaging.Filters
 Imports System.IO
 
 Partial Public Class Form1

@@ -1,12 +1,4 @@
 Option Strict On
-Imports System.Data.OleDb
-Imports System.Windows.Forms
-
-Imports AForge.Video
-Imports AForge.Video.DirectShow
-
-
-Imports ToolJaltalorBase.Import
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

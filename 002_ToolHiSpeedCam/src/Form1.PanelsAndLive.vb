@@ -1,11 +1,6 @@
 Option Explicit On
 
-Imports ToolHiSpeedCam.Form1
-Imports ToolJaltalorBase.ctrlImg
-Imports AForge.Video
 Imports AForge.Video.DirectShow
-Imports System.Runtime.InteropServices
-Imports ToolJaltalorBase
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.ComponentModel
-Imports System.Drawing.Imaging
-Imports System.Threading
-
 Imports AForge.Video
 Imports AForge.Video.DirectShow
 Imports AForge.Video.VFW

@@ -1,12 +1,4 @@
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports System.Net.Sockets
-Imports System.Text
-
-
-Imports System.Runtime.InteropServices
 Imports AForge.Video.DirectShow
-Imports AForge.Video
-
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

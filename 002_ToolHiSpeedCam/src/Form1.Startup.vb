@@ -1,12 +1,5 @@
-Imports ToolJaltalorBase
-Imports AForge
 Imports AForge.Video
 Imports AForge.Video.DirectShow
-Imports AForge.Video.VFW
-Imports System.Math
-Imports System.Threading
-Imports System.IO
-Imports System.ComponentModel
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

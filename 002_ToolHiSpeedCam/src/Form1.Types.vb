@@ -1,15 +1,4 @@
-Imports System.Threading
-
-Imports System.Drawing
-Imports ToolJaltalorBase
-Imports AForge
-Imports AForge.Video
 Imports AForge.Video.DirectShow
-Imports AForge.Video.VFW
-Imports AForge.Controls
-Imports AForge.Imaging
-Imports AForge.Imaging.Filters
-Imports System.Windows.Forms
 
 Partial Public Class Form1
     Inherits Form

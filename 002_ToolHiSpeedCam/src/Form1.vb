@@ -1,8 +1,5 @@
 Option Explicit On
-Imports AForge.Video
 Imports AForge.Video.DirectShow
-Imports AForge.Video.VFW
-Imports ToolJaltalorBase
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Form1

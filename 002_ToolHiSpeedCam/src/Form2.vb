@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports ToolJaltalorBase
 
 Public Class Form2
 

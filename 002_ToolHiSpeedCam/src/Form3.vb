@@ -1,5 +1,3 @@
-Imports AForge.Imaging.Filters
-Imports System.Drawing.Imaging
 Public Class Form3
     Structure _GetPixcel
         Public posMouseDown As Point
