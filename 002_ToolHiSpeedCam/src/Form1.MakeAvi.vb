@@ -776,21 +776,21 @@ Partial Public Class Form1
             files = getInfoFolderCam(Convert.ToInt16(nudCamFolderNo.Value - 1), infoMakeAvi.Fileextetion)
             If files.Length < nudFileNo_Filter.Value Then
                 Select Case dispPnlNo
-                    Case _loadOrSave.frmKind_trimingImg
+                    Case _frmKind.frmKind_trimingImg
                         lblMes_triming.Text = "画像ファイルがありません"
-                    Case _loadOrSave.frmKind_Color
+                    Case _frmKind.frmKind_Color
                         lblMes_FilterColor.Text = "画像ファイルがありません"
-                    Case _loadOrSave.frmKind_Gray
+                    Case _frmKind.frmKind_Gray
                         lblMes_FilterGray.Text = "画像ファイルがありません"
                 End Select
                 Return False
             Else
                 Select Case dispPnlNo
-                    Case _loadOrSave.frmKind_trimingImg
+                    Case _frmKind.frmKind_trimingImg
                         lblMes_triming.Text = ""
-                    Case _loadOrSave.frmKind_Color
+                    Case _frmKind.frmKind_Color
                         lblMes_FilterColor.Text = ""
-                    Case _loadOrSave.frmKind_Gray
+                    Case _frmKind.frmKind_Gray
                         lblMes_FilterGray.Text = ""
                 End Select
             End If

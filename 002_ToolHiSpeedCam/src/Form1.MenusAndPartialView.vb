@@ -61,7 +61,7 @@ Partial Public Class Form1
         ' carries over.
         Call flgTrimingReset()
         lblMes_triming.Text = ""
-        dispPnlNo = _loadOrSave.frmKind_trimingImg
+        dispPnlNo = _frmKind.frmKind_trimingImg
         Call setDispPnl(dispPnlNo)
         If Form2.Visible = True Then
             Form2.Close()
@@ -78,7 +78,7 @@ Partial Public Class Form1
         ' left.
         flgTriming_Enable = False
         lblMes_FilterColor.Text = ""
-        dispPnlNo = _loadOrSave.frmKind_Color
+        dispPnlNo = _frmKind.frmKind_Color
         Call setDispPnl(dispPnlNo)
         If Form2.Visible = True Then
             Form2.Close()
@@ -91,7 +91,7 @@ Partial Public Class Form1
         dispImg_Triming()
         flgTriming_Enable = False
         lblMes_FilterGray.Text = ""
-        dispPnlNo = _loadOrSave.frmKind_Gray
+        dispPnlNo = _frmKind.frmKind_Gray
         Call setDispPnl(dispPnlNo)
         If Form2.Visible = True Then
             Form2.Close()

@@ -104,17 +104,17 @@ Partial Public Class Form1
                 Me.Size = New Size(gbxVideoDevice.Location.X + gbxVideoDevice.Size.Width + dispPnl_top.X * 2, gbxVideoDevice.Location.Y + gbxVideoDevice.Size.Height + dispPnl_top.Y * 2)
                 clbxDeviceList.Enabled = True
 
-            Case _loadOrSave.frmKind_trimingImg
+            Case _frmKind.frmKind_trimingImg
                 gbxSelectFolderCam.Location = New Point(dispPnl_top.X, dispPnl_top.Y)
                 gbxTriming.Location = New Point(gbxSelectFolderCam.Location.X, gbxSelectFolderCam.Location.Y + gbxSelectFolderCam.Size.Height)
                 Me.Size = New Size(gbxTriming.Location.X + gbxTriming.Size.Width + dispPnl_top.X * 2, gbxTriming.Location.Y + gbxTriming.Size.Height + dispPnl_top.Y * 2)
 
-            Case _loadOrSave.frmKind_Color
+            Case _frmKind.frmKind_Color
                 gbxSelectFolderCam.Location = New Point(dispPnl_top.X, dispPnl_top.Y)
                 gbxFilterColor.Location = New Point(gbxSelectFolderCam.Location.X, gbxSelectFolderCam.Location.Y + gbxSelectFolderCam.Size.Height)
                 Me.Size = New Size(gbxFilterColor.Location.X + gbxFilterColor.Size.Width + dispPnl_top.X * 2, gbxFilterColor.Location.Y + gbxFilterColor.Size.Height + dispPnl_top.Y * 2)
 
-            Case _loadOrSave.frmKind_Gray
+            Case _frmKind.frmKind_Gray
                 gbxSelectFolderCam.Location = New Point(dispPnl_top.X, dispPnl_top.Y)
                 gbxFilterGray.Location = New Point(gbxSelectFolderCam.Location.X, gbxSelectFolderCam.Location.Y + gbxSelectFolderCam.Size.Height)
                 Me.Size = New Size(gbxFilterGray.Location.X + gbxFilterGray.Size.Width + dispPnl_top.X * 2, gbxFilterGray.Location.Y + gbxFilterGray.Size.Height + dispPnl_top.Y * 2)
