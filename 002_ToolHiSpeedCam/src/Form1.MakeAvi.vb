@@ -23,8 +23,7 @@ Partial Public Class Form1
             ' Lets the red button and the cleared label paint before the long run blocks the UI.
             Application.DoEvents()
 
-            Dim camNo As Int16 = 0
-            camNo = Convert.ToInt16(nudCamFolderNo.Value)
+            Dim camNo As Int16 = Convert.ToInt16(nudCamFolderNo.Value)
 
             Dim flgFileSizeOver As Boolean = False
             Dim retSize As Int64 = 0

@@ -252,7 +252,7 @@ Partial Public Class Form1
             If infoMultiDisp_Tmp(monNo).enable Then
                 ' A channel stays enabled only if its area has positive width and height, so
                 ' saving a zero-size area switches that monitor off.
-                infoMultiDisp_Tmp(monNo).enable = If(infoMultiDisp_Tmp(monNo).infoTriming.Width > 0 And infoMultiDisp_Tmp(monNo).infoTriming.Height > 0, True, False)
+                infoMultiDisp_Tmp(monNo).enable = infoMultiDisp_Tmp(monNo).infoTriming.Width > 0 And infoMultiDisp_Tmp(monNo).infoTriming.Height > 0
                 infoMultiDisp_Tmp(monNo).setting = False
                 ' The working entry is written to infoMultiDisp only on save, so leaving setting
                 ' mode any other way keeps the last saved area.

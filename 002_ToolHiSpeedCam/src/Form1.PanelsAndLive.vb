@@ -340,25 +340,25 @@ Partial Public Class Form1
             ' visibility is left as it was.
             If cam.GetCameraProperty(CameraControlProperty.Exposure, PropertyCam.Exposure.val, PropertyCam.Exposure.controlFlag) = True Then
                 ' A reported value of 0 hides the control, and any other value shows it.
-                NudExposureVal.Visible = If(PropertyCam.Exposure.val = 0, False, True)
+                NudExposureVal.Visible = PropertyCam.Exposure.val <> 0
             End If
             If cam.GetCameraProperty(CameraControlProperty.Focus, PropertyCam.Focus.val, PropertyCam.Focus.controlFlag) = True Then
-                nudFocusVal.Visible = If(PropertyCam.Focus.val = 0, False, True)
+                nudFocusVal.Visible = PropertyCam.Focus.val <> 0
             End If
             If cam.GetCameraProperty(CameraControlProperty.Iris, PropertyCam.Iris.val, PropertyCam.Iris.controlFlag) = True Then
-                nudIrisVal.Visible = If(PropertyCam.Iris.val = 0, False, True)
+                nudIrisVal.Visible = PropertyCam.Iris.val <> 0
             End If
             If cam.GetCameraProperty(CameraControlProperty.Pan, PropertyCam.Pan.val, PropertyCam.Pan.controlFlag) = True Then
-                nudPanVal.Visible = If(PropertyCam.Pan.val = 0, False, True)
+                nudPanVal.Visible = PropertyCam.Pan.val <> 0
             End If
             If cam.GetCameraProperty(CameraControlProperty.Roll, PropertyCam.Roll.val, PropertyCam.Roll.controlFlag) = True Then
-                nudRollVal.Visible = If(PropertyCam.Roll.val = 0, False, True)
+                nudRollVal.Visible = PropertyCam.Roll.val <> 0
             End If
             If cam.GetCameraProperty(CameraControlProperty.Tilt, PropertyCam.Tilt.val, PropertyCam.Tilt.controlFlag) = True Then
-                nudTiltVal.Visible = If(PropertyCam.Tilt.val = 0, False, True)
+                nudTiltVal.Visible = PropertyCam.Tilt.val <> 0
             End If
             If cam.GetCameraProperty(CameraControlProperty.Zoom, PropertyCam.Zoom.val, PropertyCam.Zoom.controlFlag) = True Then
-                nudZoomVal.Visible = If(PropertyCam.Zoom.val = 0, False, True)
+                nudZoomVal.Visible = PropertyCam.Zoom.val <> 0
             End If
         Catch ex As Exception
 
