@@ -1,6 +1,4 @@
 using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
-using System;
 
 namespace ToolJaltalorBase
 {
@@ -13,7 +11,7 @@ namespace ToolJaltalorBase
         }
         public int intRnd(int min, int max)
         {
-            return checked((int)Math.Round(Conversion.Int((max - min + 1) * VBMath.Rnd() + min)));
+            return checked((int)Conversion.Int((max - min + 1) * VBMath.Rnd() + min));
         }
     }
 }
