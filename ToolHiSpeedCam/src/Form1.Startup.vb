@@ -4,16 +4,14 @@ Imports AForge.Video.DirectShow
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Upper bounds are inclusive in VB, so each (8) array below holds 9 slots, one per camera, and
-    ''' each (9) array holds 10.
-    ''' </summary>
     Public lic As New ToolJaltalorBase.License
     ''' <summary>
     ''' Used both to encrypt cmo.cnf and to read cmo.lic, so changing it makes existing settings and
     ''' licence files unreadable.
     ''' </summary>
     Public Const password_Conf As String = "gs3uhcj3de"
+    ' Upper bounds are inclusive in VB, so each (8) array below holds 9 slots, one per camera, and
+    ' each (9) array holds 10.
     Public trimingFilter_cam(8) As _Triming_Filter
     Public flgTriming_Enable As Boolean = False
     Public flgWrite_Triming As Boolean = False
